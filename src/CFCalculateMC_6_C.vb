@@ -1,0 +1,25 @@
+Option Strict On
+
+Imports Milazo.RenteRa.TopVent
+
+''' <summary>
+''' Parameterless entry point for size 6 with register type C; all calculation is inherited from
+''' CFCalculateMC_Base.
+''' </summary>
+Public Class CFCalculateMC_6_C
+    Inherits CFCalculateMC_Base
+
+#Region "Declaration"
+    Private Const GERAETE_GROESSE As CFDataTopVent.EGeraeteGroessen = CFDataTopVent.EGeraeteGroessen.GROESSE_6
+    Private Const REGISTER_TYP As CFDataTopVent.ERegisterTyp = CFDataTopVent.ERegisterTyp.TYP_C
+#End Region
+
+#Region "constructor"
+    ''' <summary>
+    ''' kleinstanzeigen Konstruktor
+    ''' </summary>
+    Sub New()
+        MyBase.New(GERAETE_GROESSE, REGISTER_TYP)
+    End Sub
+#End Region
+End Class

@@ -1,0 +1,23 @@
+''' <summary>
+''' Size 9 calculation with register A and second register D. The pair is passed in that order.
+''' </summary>
+Public Class CFCalculateMHC_9_AD
+  Inherits TopVent.CFCalculateMHC_Base
+
+#Region "Member"
+  Private Const GERAETE_GROESSE As CFDataTopVent.EGeraeteGroessen = CFDataTopVent.EGeraeteGroessen.GROESSE_9
+  Private Const REGISTER_TYP As CFDataTopVent.ERegisterTyp = CFDataTopVent.ERegisterTyp.TYP_A
+  Private Const REGISTER_TYP2 As CFDataTopVent.ERegisterTyp = CFDataTopVent.ERegisterTyp.TYP_D
+#End Region
+
+
+#Region "MHC_9_AD"
+
+#Region "New"
+  Public Sub New()
+    MyBase.New(CFCalculateMHC_9_AD.GERAETE_GROESSE, CFCalculateMHC_9_AD.REGISTER_TYP, CFCalculateMHC_9_AD.REGISTER_TYP2)
+  End Sub
+#End Region
+
+#End Region
+End Class

@@ -1,0 +1,22 @@
+Option Strict On
+
+Imports Milazo.RenteRa.TopVentGas
+
+''' <summary>
+''' Fixes size 6 and register type 60; the CFDataNGV object and calculation come from
+''' CFCalculateNGVBase.
+''' </summary>
+Public Class CFCalculateNGV_6_60
+    Inherits CFCalculateNGVBase
+
+#Region "Declaration"
+    Private Const GERAETE_GROESSE As CFDataTopVentGas.EGeraeteGroessen = CFDataTopVentGas.EGeraeteGroessen.GROESSE_6
+    Private Const REGISTER_TYP As CFDataTopVentGas.ERegisterTyp = CFDataTopVentGas.ERegisterTyp.TYP_60
+#End Region
+
+#Region "constructor"
+    Sub New()
+        MyBase.New(GERAETE_GROESSE, REGISTER_TYP)
+    End Sub
+#End Region
+End Class

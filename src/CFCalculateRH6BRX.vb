@@ -1,0 +1,45 @@
+Option Strict On
+Option Explicit On
+Imports Milazo.Core
+Imports Milazo.RenteRa.HVAC
+
+''' -------------------------------------------------------------------------------------------------
+''' <summary>   Class is used to control the calculation process. </summary>
+''' 
+''' <remarks>  , 18.01.2011. </remarks>
+''' -------------------------------------------------------------------------------------------------
+Public Class CFCalculateRH6BRX
+    Inherits CFCalculateRHBase
+
+#Region "Fields"
+
+    ''' <summary>
+    ''' These constants fix this calculator to size 6, the RX heat exchanger and coil type B.
+    ''' Callers cannot choose another combination.
+    ''' </summary>
+    Private Const GERAETE_GROESSE As CFDataRoofVent.EGeraeteGroessen = CFDataRoofVent.EGeraeteGroessen.GROESSE_6
+    Private Const PWT_GROESSE As CFDataRoofVent.ERueckwaermzahl = CFDataRoofVent.ERueckwaermzahl.GROESSE_RX
+    Private Const REGISTER_TYP As CFDataRoofVent.ERegisterTyp = CFDataRoofVent.ERegisterTyp.TYP_B
+
+#End Region
+
+#Region "Methods"
+
+#Region "Construction/Destruction/Initialisation"
+
+    ''' -------------------------------------------------------------------------------------------------
+    ''' <summary>   Initializes a new instance of the <see cref="CFCalculateRH6BRX"/> class.</summary> 
+    ''' 
+    ''' <remarks>   , 18.01.2011. </remarks>
+    ''' -------------------------------------------------------------------------------------------------
+    Sub New()
+        ' The constructor takes no arguments, so every instance uses exactly the combination
+        ' fixed above.
+        MyBase.New(GERAETE_GROESSE, PWT_GROESSE, REGISTER_TYP)
+    End Sub
+
+#End Region
+
+#End Region
+
+End Class

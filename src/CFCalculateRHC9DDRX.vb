@@ -1,0 +1,20 @@
+Imports Milazo.RenteRa.CFDataRoofVent
+
+''' <summary>
+''' Size 9, RX, heating coil type D, cooling coil type D. Differs from 9DCRX only in cooling.
+''' </summary>
+Public Class CFCalculateRHC9DDRX
+    Inherits CFCalculateRHCBase
+
+
+    Private Const GERAETE_GROESSE As EGeraeteGroessen = EGeraeteGroessen.GROESSE_9
+    Private Const PWT_GROESSE As ERueckwaermzahl = ERueckwaermzahl.GROESSE_RX
+    Private Const REGISTER_TYP As ERegisterTyp = ERegisterTyp.TYP_D
+    Private Const REGISTER_TYP2 As ERegisterTyp = ERegisterTyp.TYP_D
+
+
+    Public Sub New()
+        MyBase.New(GERAETE_GROESSE, PWT_GROESSE, REGISTER_TYP, REGISTER_TYP2)
+    End Sub
+
+End Class

@@ -1,0 +1,22 @@
+''' <summary>
+''' Size 9 calculation with register B. Only these constants differ from the other TH classes.
+''' </summary>
+Public Class CFCalculateTH_9_B
+  Inherits TopVent.CFCalculateTH_Base
+
+#Region "Member"
+  Private Const GERAETE_GROESSE As CFDataTopVent.EGeraeteGroessen = CFDataTopVent.EGeraeteGroessen.GROESSE_9
+  Private Const REGISTER_TYP As CFDataTopVent.ERegisterTyp = CFDataTopVent.ERegisterTyp.TYP_B
+#End Region
+
+
+#Region "TH_9_B"
+
+#Region "New"
+  Public Sub New()
+    MyBase.New(CFCalculateTH_9_B.GERAETE_GROESSE, CFCalculateTH_9_B.REGISTER_TYP)
+  End Sub
+#End Region
+
+#End Region
+End Class

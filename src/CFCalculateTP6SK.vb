@@ -1,0 +1,33 @@
+Option Strict On
+
+Imports Milazo.RenteRa.TopVent
+
+''' <summary>
+''' Fixes size 6 and TP type R_SK, with electric register S, cooling register K and no water
+''' register.
+''' </summary>
+Public Class CFCalculateTP6SK
+    Inherits CFCalculateTPBase
+
+#Region "Declaration"
+    Private Const TP_TYPE As CFDataTopVent.ETPTyp = CFDataTopVent.ETPTyp.TP_R_SK
+    Private Const GERAETE_GROESSE As CFDataTopVent.EGeraeteGroessen = CFDataTopVent.EGeraeteGroessen.GROESSE_6
+    Private Const REGISTERTYP As CFDataTopVent.ERegisterTyp = CFDataTopVent.ERegisterTyp.NONE
+    Private Const ELREGISTERTYP As CFDataTopVent.EELRegisterTyp = CFDataTopVent.EELRegisterTyp.TYP_S
+    Private Const REGISTERTYPKUEHLEN As CFDataTopVent.ERegisterTypKuehlen = CFDataTopVent.ERegisterTypKuehlen.TYP_K
+#End Region
+
+#Region "constructor"
+    ''' <summary>
+    ''' kleinstanzeigen Konstruktor
+    ''' </summary>
+    Sub New()
+
+        ' Arguments are positional: TP type, size, register, electric register and then cooling
+        ' register.
+        MyBase.New(TP_TYPE, GERAETE_GROESSE, REGISTERTYP, ELREGISTERTYP, REGISTERTYPKUEHLEN)
+
+    End Sub
+#End Region
+
+End Class

@@ -1,0 +1,16 @@
+Option Strict On
+Option Explicit On
+''' <summary>
+''' Fixes only size T_3. All calculation happens in CFCalculateTWBase.
+''' </summary>
+Public Class CFCalculateTW3
+    Inherits CFCalculateTWBase
+
+    Private Const GERAETE_GROESSE As CFDataTopVent.ETV_TW_GeraeteGroessen = CFDataTopVent.ETV_TW_GeraeteGroessen.T_3
+
+    Public Sub New()
+        MyBase.New(GERAETE_GROESSE)
+
+    End Sub
+
+End Class

@@ -1,0 +1,52 @@
+Option Explicit On
+Option Strict On
+
+Partial Public Class CFOutputDimensions
+    Inherits CFRichTextBoxBase
+    Implements IOutput
+
+#Region " Constructor"
+
+    ''' <summary>
+    ''' Text for this output is taken from the dimensions resource set.
+    ''' </summary>
+    Public Sub New(ByVal i_nTabIndex As Integer, ByVal io_rtbText As RichTextBox)
+        MyBase.New(i_nTabIndex, io_rtbText, CFRessourcenmanager.EResourceTypes.ResOutputDimensions)
+    End Sub
+
+#End Region
+
+#Region " Interface members"
+
+    Public Overrides ReadOnly Property TabIndex() As Integer Implements IOutput.TabIndex 'Klassen
+        Get
+            Return MyBase.TabIndex
+        End Get
+
+    End Property
+
+    Public Overrides ReadOnly Property RtbTextBox() As System.Windows.Forms.RichTextBox Implements IOutput.RtbTextBox 'Klassen
+        Get
+            Return MyBase.RtbTextBox
+        End Get
+
+    End Property
+
+    ''' <summary>
+    ''' Delegates to the base Clear, which empties the shared rich text box.
+    ''' </summary>
+    Public Sub ClearData() Implements IOutput.ClearData
+        Clear()
+    End Sub
+
+    Public Overrides Sub LockUpdates() Implements IOutput.LockUpdates
+        MyBase.LockUpdates()
+    End Sub
+
+    Public Overrides Sub UnlockUpdates()
+        MyBase.UnlockUpdates()
+    End Sub
+
+#End Region
+
+End Class
