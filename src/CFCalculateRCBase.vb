@@ -46,7 +46,7 @@ Public Class CFCalculateRCBase
     ''' 
     ''' <param name="i_oInput"> Input data. </param>
     ''' -------------------------------------------------------------------------------------------------
-    Public Overridable Sub Calculate(ByVal i_oInput As HVAC.CFInput) Implements HVAC.ICalculate.Calculate
+    Public Overridable Sub Calculate(ByVal i_oInput As CFInput) Implements ICalculate.Calculate
 
 #Region "Keys"
 

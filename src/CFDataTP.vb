@@ -292,7 +292,7 @@ Public Class CFDataTP : Inherits CFDataTopVent : Implements IData
     Dim i As Integer
 
     Try
-      i = GetIndexK_M(j, m_eRegisterTyp, m_eELRegisterTyp, m_eRegisterTypKuehlen)
+      i = GetIndexK_M(m_eGeraeteGroesse, m_eRegisterTyp, m_eELRegisterTyp, m_eRegisterTypKuehlen)
 
       ' An unmatched combination gives -1, and this array access then throws. The message reports
       ' the index, so -1 points to a missing index entry rather than a missing key.
@@ -306,7 +306,7 @@ Public Class CFDataTP : Inherits CFDataTopVent : Implements IData
     Dim i As Integer
 
     Try
-      i = GetIndexR_SK(j, m_eRegisterTyp, m_eELRegisterTyp, m_eRegisterTypKuehlen)
+      i = GetIndexR_SK(m_eGeraeteGroesse, m_eRegisterTyp, m_eELRegisterTyp, m_eRegisterTypKuehlen)
 
       Return dicValuesR_SK(i_strValue)(i)
     Catch ex As Exception
@@ -318,7 +318,7 @@ Public Class CFDataTP : Inherits CFDataTopVent : Implements IData
     Dim i As Integer
 
     Try
-      i = GetIndexAK(j, m_eRegisterTyp, m_eELRegisterTyp, m_eRegisterTypKuehlen)
+      i = GetIndexAK(m_eGeraeteGroesse, m_eRegisterTyp, m_eELRegisterTyp, m_eRegisterTypKuehlen)
 
       Return dicValuesAK(i_strValue)(i)
     Catch ex As Exception

@@ -39,6 +39,33 @@ Partial Public Class CFOutputDimensions
         Clear()
     End Sub
 
+    ''' <summary>
+    ''' Shows the dimension drawing of the unit type. The image reaches the read-only box through
+    ''' the clipboard, as the HX diagram does.
+    ''' </summary>
+    Public Function FillData(ByVal i_oResult As CFCalculate.TResult, ByVal i_eSubLanguage As CFRessourcenmanager.ESubLanguage) As Boolean Implements IOutput.FillData
+        Me.m_oResult = i_oResult
+
+        Try
+            Dim device As CCommon.TDeviceDescription = CType(i_oResult.oInput.Input.Value("Device"), CCommon.TDeviceDescription)
+            Dim strImage As String = CFDataCommon.GetImage(device.Family, CStr(i_oResult.oResults.Value("Gtyp")))
+            Dim oImage As Image = CFRessourcenmanager.GetInstance().Image(strImage)
+
+            Clipboard.Clear()
+            Clipboard.SetImage(oImage)
+            m_rtbText.ReadOnly = False
+            If Clipboard.ContainsImage() Then
+                m_rtbText.Paste()
+            End If
+            m_rtbText.ReadOnly = True
+
+        Catch ex As Exception
+            AddNotImplemented()
+        End Try
+
+        Return True
+    End Function
+
     Public Overrides Sub LockUpdates() Implements IOutput.LockUpdates
         MyBase.LockUpdates()
     End Sub

@@ -1122,7 +1122,7 @@ Public Class CFOutputTechnicalData
         ' UnitType is cast to ETopVentGasDeviceTypes before it is compared.
         Select Case CType(CType(m_oResult.oInput.Input.Value("Device"), TDeviceDescription).UnitType, ETopVentGasDeviceTypes)
             ' DGV, NGV and MG2015 print the same sheet.
-            Case ETopVentGasDeviceTypes.DGV, ETopVentGasDeviceTypes.NGV, ETopVentGasDeviceTypes.MG2015
+            Case ETopVentGasDeviceTypes.DGV, ETopVentGasDeviceTypes.NGV, ETopVentGasDeviceTypes.MG
                 FillDataDGV_NGV_MG2015()
             Case ETopVentGasDeviceTypes.GV
                 FillDataGV2015()

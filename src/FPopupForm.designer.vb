@@ -1,5 +1,4 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-<Obsolete("Popup no longer supported")> _
 Partial Class FPopupForm
     Inherits System.Windows.Forms.Form
 

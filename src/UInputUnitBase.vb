@@ -63,10 +63,6 @@ Public Class UInputUnitBase
 
             ' Families without a case leave m_oControl as it was, so the panel removed above is
             ' added again.
-            Case EFamilies.Safety
-
-            Case EFamilies.Broiler
-
             Case Else
 
         End Select
@@ -160,7 +156,7 @@ Public Class UInputUnitBase
     ''' </summary>
         Public Sub New(ByVal i_nDeviceType As Integer, _
             ByVal i_strControl As String, _
-            ByVal i_ardblLimits() As Double)
+            ByVal ParamArray i_ardblLimits() As Double)
 
             m_nDeviceType = i_nDeviceType
             m_strControl = i_strControl

@@ -16,11 +16,11 @@ Public Class UInputUnitProcessVent
     ''' that name and by unit type.
     ''' </summary>
     Private Shared LIMITS() As TInputLimits = {
-        New TInputLimits(CCommon.EDevice.ProcessVentDuo_Option, "uZusDruckverlust", _
+        New TInputLimits(CCommon.EProcessVentDeviceTypes.PV, "uZusDruckverlust", _
                          {0, dp_ZUL_Max_Optionen, 0, 0, 0, 0}),
-        New TInputLimits(CCommon.EDevice.ProcessVent_Duo, "uZusDruckverlust", _
+        New TInputLimits(CCommon.EProcessVentDeviceTypes.PVH, "uZusDruckverlust", _
                          {0, 760, 0, 0, 0, 0}),
-         New TInputLimits(CCommon.EDevice.ProcessVent_Avant, "uZusDruckverlust", _
+         New TInputLimits(CCommon.EProcessVentDeviceTypes.PVC, "uZusDruckverlust", _
                          {0, 580, 0, 0, 0, 0})
     }
 
@@ -36,11 +36,11 @@ Public Class UInputUnitProcessVent
     Public Shared INPUTMASK_UNITTYPE() As CCommon.TInputMask = _
     {
            New CCommon.TInputMask(CCommon.EEnergy.Central, CCommon.EAirHandling.SupplyAndExtractingAirHandlingUnits, CCommon.EFamilies.ProcessVent, _
-                         CCommon.EDevice.ProcessVentDuo_Option, "10000000", "00000000", DISABLED, DISABLED),
+                         CCommon.EProcessVentDeviceTypes.PV, "10000000", "00000000", DISABLED, DISABLED),
            New CCommon.TInputMask(CCommon.EEnergy.Central, CCommon.EAirHandling.SupplyAndExtractingAirHandlingUnits, CCommon.EFamilies.ProcessVent, _
-                         CCommon.EDevice.ProcessVent_Duo, "10000000", "00000000", DISABLED, DISABLED),
+                         CCommon.EProcessVentDeviceTypes.PVH, "10000000", "00000000", DISABLED, DISABLED),
            New CCommon.TInputMask(CCommon.EEnergy.Central, CCommon.EAirHandling.SupplyAndExtractingAirHandlingUnits, CCommon.EFamilies.ProcessVent, _
-                         CCommon.EDevice.ProcessVent_Avant, "10000000", "00000000", DISABLED, DISABLED)
+                         CCommon.EProcessVentDeviceTypes.PVC, "10000000", "00000000", DISABLED, DISABLED)
     }
 
     Public Sub New()

@@ -301,10 +301,10 @@ Public Class UInputUnitRoofVent
         uEffVolumenStrom.SetLimits(GetLimits(i_eDevice.UnitType, uEffVolumenStrom.Name, LIMITS))
 
         Select Case CType(i_eDevice.UnitType, CCommon.ERoofVentDeviceTypes)
-            Case CCommon.ERoofVentDeviceTypes.GP, _
-                 CCommon.ERoofVentDeviceTypes.AP, _
-                 CCommon.ERoofVentDeviceTypes.TO, _
-                 CCommon.ERoofVentDeviceTypes.TP
+            Case CCommon.ERoofVentDeviceTypes.R, _
+                 CCommon.ERoofVentDeviceTypes.RH, _
+                 CCommon.ERoofVentDeviceTypes.RC, _
+                 CCommon.ERoofVentDeviceTypes.RHC
                 uZusRegister.Visible = False
                 uZusRegisterEL.Visible = False
                 uTVorlauf.Visible = False

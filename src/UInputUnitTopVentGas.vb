@@ -156,7 +156,7 @@ Public Class UInputUnitTopVentGas
             ' therefore overwrites fan speed, mounting, filter and mixed air, so stored input must
             ' be loaded through the Input setter after SetInputMask. Unit types outside these
             ' cases keep whatever was set before.
-            Case ETopVentGasDeviceTypes.TopVent
+            Case ETopVentGasDeviceTypes.MG
                 uDrehzahl.DefaultIndex = 1
                 uMontage.DefaultIndex = 1
                 uFilter.Def1 = True
@@ -166,10 +166,10 @@ Public Class UInputUnitTopVentGas
                 uFilter.chkValue1.Checked = True
                 uMischluft.chkValue1.Checked = False
 
-            ' Same as TopVent, except that the filter is off by default.
-            Case ETopVentGasDeviceTypes.MultiVent, _
-                ETopVentGasDeviceTypes.CompactVent, _
-                ETopVentGasDeviceTypes.CompactSport
+            ' Same as MG, except that the filter is off by default.
+            Case ETopVentGasDeviceTypes.DGV, _
+                ETopVentGasDeviceTypes.NGV, _
+                ETopVentGasDeviceTypes.GV
                 uDrehzahl.DefaultIndex = 1
                 uMontage.DefaultIndex = 1
                 uFilter.Def1 = False

@@ -213,7 +213,7 @@ Public Class CFOutputSpecification
             ' not listed leaves strText empty.
             Select Case CFRessourcenmanager.GetInstance.GetLanguage()
 
-                Case CFRessourcenmanager.ESprache.DE
+                Case CFRessourcenmanager.ESprache.German
                     Select Case i_eLanguage
                         Case CFRessourcenmanager.ESubLanguage.Default
                             strText = oResEntry.strIdSpec

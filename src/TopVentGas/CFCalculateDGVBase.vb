@@ -89,7 +89,7 @@ Public Class CFCalculateDGVBase
         AddDelimiter("Berechnung Volumenstroms")
         ' Effective airflow from nominal airflow and the external pressure dp_Zul. The last
         ' argument names the result key, V_ext, which every later step reads.
-        Dim oVolumenstrom As New Milazo.RenteRa.TopVentGas.CFVolumenstromBase(m_dicResults, m_oData)
+        Dim oVolumenstrom As New Milazo.RenteRa.CFVolumenstromBase(m_dicResults, m_oData)
         oVolumenstrom.Calculate(m_dicResults.ValueDbl("Nennluftleistung"),
                                  m_dicResults.ValueDbl("dp_Zul"), "V_ext")
 
@@ -101,7 +101,7 @@ Public Class CFCalculateDGVBase
 
         'Berechnung Zulufttemperatur
         AddDelimiter("Berechnung Zulufttemperatur")
-        Dim oHB As New Milazo.RenteRa.TopVentGas.CFZulufttemperaturBase(m_dicResults, m_oData)
+        Dim oHB As New Milazo.RenteRa.CFZulufttemperaturBase(m_dicResults, m_oData)
         ' Writes T_Zuluft, which the discharge height step reads next.
         oHB.Calculate(m_dicResults.ValueDbl("V_ext"),
                         m_dicResults.ValueDbl("Nennwärmeleistung"),
@@ -111,7 +111,7 @@ Public Class CFCalculateDGVBase
         AddDelimiter("Berechnung Ausblashoehe")
         ' Reads T_Zuluft; moving this above the supply temperature step would read it before it is
         ' written.
-        Dim oAB As New Milazo.RenteRa.TopVentGas.CFAusblashoeheBase(m_dicResults, m_oData)
+        Dim oAB As New Milazo.RenteRa.CFAusblashoeheBase(m_dicResults, m_oData)
         oAB.Calculate(m_dicResults.ValueDbl("V_ext"),
                       m_dicResults.ValueDbl("T_Raumluft_Heizen"),
                       m_dicResults.ValueDbl("T_Zuluft"), "Ausblashoehe")

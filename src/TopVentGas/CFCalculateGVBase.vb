@@ -107,7 +107,7 @@ Public Class CFCalculateGVBase
 
         'Berechnung Zulufttemperatur
         AddDelimiter("Berechnung Zulufttemperatur")
-        Dim oHB As New Milazo.RenteRa.TopVentGas.CFZulufttemperaturBase(m_dicResults, m_oData)
+        Dim oHB As New Milazo.RenteRa.CFZulufttemperaturBase(m_dicResults, m_oData)
         ' Passes Nennluftleistung where the DGV and MG calculations pass V_ext, because no airflow
         ' step runs here.
         oHB.Calculate(m_dicResults.ValueDbl("Nennluftleistung"),

@@ -73,7 +73,7 @@ Public Class CFCalculateMGBase
 
         'Berechnung Volumenstroms 
         AddDelimiter("Berechnung Volumenstroms")
-        Dim oVolumenstrom As New Milazo.RenteRa.TopVentGas.CFVolumenstromBase(m_dicResults, m_oData)
+        Dim oVolumenstrom As New Milazo.RenteRa.CFVolumenstromBase(m_dicResults, m_oData)
         ' The last argument names the result key, V_ext, which every later step reads.
         oVolumenstrom.Calculate(m_dicResults.ValueDbl("Nennluftleistung"), m_dicResults.ValueDbl("dp_Zul"), "V_ext")
 
@@ -85,7 +85,7 @@ Public Class CFCalculateMGBase
 
         'Berechnung Zulufttemperatur
         AddDelimiter("Berechnung Zulufttemperatur")
-        Dim oHB As New Milazo.RenteRa.TopVentGas.CFZulufttemperaturBase(m_dicResults, m_oData)
+        Dim oHB As New Milazo.RenteRa.CFZulufttemperaturBase(m_dicResults, m_oData)
         ' Unlike the DGV version, this passes the minimum outside air volume and outside
         ' temperature along with the extract temperature.
         oHB.Calculate(m_dicResults.ValueDbl("V_ext"),
@@ -96,7 +96,7 @@ Public Class CFCalculateMGBase
 
         'Berechnung Ausblashoehe
         AddDelimiter("Berechnung Ausblashoehe")
-        Dim oAB As New Milazo.RenteRa.TopVentGas.CFAusblashoeheBase(m_dicResults, m_oData)
+        Dim oAB As New Milazo.RenteRa.CFAusblashoeheBase(m_dicResults, m_oData)
         ' Reads T_Zuluft from the step before, so the order of these two steps is fixed.
         oAB.Calculate(m_dicResults.ValueDbl("V_ext"),
                       m_dicResults.ValueDbl("T_Raumluft_Heizen"),
