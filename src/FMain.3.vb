@@ -649,6 +649,7 @@ Partial Public Class FMain
     uTVorlauf.edValue2.Value = i_oFacInput.Input.ValueDbl("T_Vorlauf_Kuehlen")
     uTRuecklauf.edValue2.Value = i_oFacInput.Input.ValueDbl("T_Ruecklauf_Kuehlen")
     uMedium.Values.SelectedValue = CInt(i_oFacInput.Input.Value("Medium"))
+    uMediumCooling.Values.SelectedValue = CInt(i_oFacInput.Input.Value("Medium_Kuehlen"))
     uTRaum2.Values.SelectedValue = CInt(i_oFacInput.Input.Value("T_Raumluft_2"))
     uTVorRuecklauf.Values.SelectedValue = CInt(i_oFacInput.Input.Value("T_VorRuecklauf"))
     uMedium2.Values.SelectedValue = CInt(i_oFacInput.Input.Value("Medium_2"))

@@ -177,11 +177,9 @@ Public Class UInputUnitRoofVent
                 uTRuecklauf.edValue1.Value = oDictValues.ValueDbl("ZusRegister_T_Ruecklauf_Heizen")
                 uTVorlauf.edValue2.Value = oDictValues.ValueDbl("ZusRegister_T_Vorlauf_Kuehlen")
                 uTRuecklauf.edValue2.Value = oDictValues.ValueDbl("ZusRegister_T_Ruecklauf_Kuehlen")
-                ' The stored enum value is used directly as a list index, while the getter stores
-                ' the item's Key. The round trip only holds while the medium keys equal their list
-                ' positions.
+                ' The getter stores the item's Key, so the item is found by its key.
                 Dim nMedium As Integer = CInt(oDictValues.Value("ZusRegister_Medium"))
-                uMedium.Values.SelectedIndex = nMedium
+                uMedium.Values.SelectedValue = nMedium
             End If
         End Set
         '*)

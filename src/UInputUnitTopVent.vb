@@ -165,7 +165,7 @@ Partial Public Class UInputUnitTopVent
           uTVorlauf.edValue2.Value = value.ValueDbl("ZusRegister_T_Vorlauf_Kuehlen")
           uTRuecklauf.edValue2.Value = value.ValueDbl("ZusRegister_T_Ruecklauf_Kuehlen")
           Dim nKey As Integer = value.Value("ZusRegister_Medium")
-          uMedium.Values.SelectedIndex = nKey
+          uMedium.Values.SelectedValue = nKey
         End If
       End Set
     End Property

@@ -15,6 +15,12 @@ Public Class CDictObject
     Inherits Dictionary(Of String, Object)
     Implements IXmlSerializable
 
+    ''' <summary>
+    ''' The enums an input holds; the Object serializer writes them with their type, so that they
+    ''' come back as the same enum and not as a number.
+    ''' </summary>
+    Private Shared ReadOnly VALUE_TYPES As Type() = {GetType(EMedium), GetType(EFilter), GetType(EFanSpeed), GetType(EMounting), GetType(EOrientation)}
+
     'must be implemented for ixmlseriaable
     Public Function GetSchema() As XmlSchema Implements IXmlSerializable.GetSchema
 
@@ -61,7 +67,7 @@ Public Class CDictObject
                         Add(key, currentValue)
 
                     Case Else
-                        Dim valueSerializer As New XmlSerializer(GetType(Object))
+                        Dim valueSerializer As New XmlSerializer(GetType(Object), VALUE_TYPES)
                         Dim currentValue As Object = valueSerializer.Deserialize(reader)
 
                         Add(key, currentValue)
@@ -114,7 +120,7 @@ Public Class CDictObject
                     valueSerializerDev.Serialize(writer, CType(value, TDeviceDescription))
 
                 Else
-                    Dim valueSerializer As New XmlSerializer(GetType(Object))
+                    Dim valueSerializer As New XmlSerializer(GetType(Object), VALUE_TYPES)
                     valueSerializer.Serialize(writer, value)
 
                 End If
