@@ -309,7 +309,7 @@ Public Class CFRegisterWP
 
         If iT_In_Register_WP > LIMIT_COOLING_MAX_T_IN_REGISTER_WP Then
             iT_In_Register_WP = Int32.MaxValue
-            AddHinweis("HinweisLufteintrittVerfluessigerWPMaxKuehlen", CFormatHelper.Format(LIMIT_HEATING_MAX_T_IN_REGISTER_WP, CFormatHelper.EStdFormat.Strom))
+            AddHinweis("HinweisLufteintrittVerfluessigerWPMaxKuehlen", CFormatHelper.Format(LIMIT_COOLING_MAX_T_IN_REGISTER_WP, CFormatHelper.EStdFormat.Strom))
         End If
 
         Return iT_In_Register_WP
