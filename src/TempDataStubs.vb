@@ -26,34 +26,6 @@ Public Class CFDataRHC : Inherits CTempDataStub
     Public Sub New(ParamArray a As Object())
     End Sub
 End Class
-Public Class CFDataTHC : Inherits CTempDataStub
-    Public Sub New(ParamArray a As Object())
-    End Sub
-End Class
-Public Class CFDataMC : Inherits CTempDataStub
-    Public Sub New(ParamArray a As Object())
-    End Sub
-End Class
-Public Class CFDataMHC : Inherits CTempDataStub
-    Public Sub New(ParamArray a As Object())
-    End Sub
-End Class
-Public Class CFDataMG : Inherits CTempDataStub
-    Public Sub New(ParamArray a As Object())
-    End Sub
-End Class
-Public Class CFDataDGV : Inherits CTempDataStub
-    Public Sub New(ParamArray a As Object())
-    End Sub
-End Class
-Public Class CFDataNGV : Inherits CTempDataStub
-    Public Sub New(ParamArray a As Object())
-    End Sub
-End Class
-Public Class CFDataGV : Inherits CTempDataStub
-    Public Sub New(ParamArray a As Object())
-    End Sub
-End Class
 Public Class CFRegisterPV : Inherits CFRegisterHeating
     Public Sub New(ByVal d As CDictObject, ByVal o As IData, ByVal a As Object)
         MyBase.New(d, o)

@@ -244,8 +244,8 @@ Partial Public Class UInputUnitTopVent
 
       uEffVolumenStrom.SetLimits(GetLimits(i_eDevice.UnitType, uEffVolumenStrom.Name, LIMITS))
 
-      ' The filter default is index 0 for recirculation types and 1 for supply air types. Fan
-      ' speed uses index 1 for both.
+      ' The filter default is index 0 (none) for both groups: the supply air types offer no filter
+      ' and their data hold no filter values. Fan speed uses index 1 for both.
       Select Case CType(i_eDevice.UnitType, CCommon.ETopVentDeviceTypes)
         Case CCommon.ETopVentDeviceTypes.TH, CCommon.ETopVentDeviceTypes.TC, CCommon.ETopVentDeviceTypes.THC, CCommon.ETopVentDeviceTypes.TP
           uDrehzahl.DefaultIndex = 1
@@ -255,10 +255,10 @@ Partial Public Class UInputUnitTopVent
           uFilter.Values.SelectedIndex = 0
         Case CCommon.ETopVentDeviceTypes.MH, CCommon.ETopVentDeviceTypes.MC, CCommon.ETopVentDeviceTypes.MHC
           uDrehzahl.Values.SelectedIndex = 1
-          uFilter.Values.SelectedIndex = 1
+          uFilter.Values.SelectedIndex = 0
 
           uDrehzahl.DefaultIndex = 1
-          uFilter.DefaultIndex = 1
+          uFilter.DefaultIndex = 0
         Case CCommon.ETopVentDeviceTypes.TV, CCommon.ETopVentDeviceTypes.TW
 
       End Select

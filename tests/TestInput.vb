@@ -1,3 +1,7 @@
+' TestInput builds the unit panels, and WinForms controls under Mono crash when test classes build
+' them on parallel threads: the test classes run one after another.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Builds the calculation input the way FMain.GetInputValues does after "Standardwerte": the common
 ''' fields at the defaults of CFInputLimits, the first entry of each list, and the unit panel's own

@@ -280,7 +280,7 @@ Namespace TopVent
 
       AddDelimiter("Input Data")
       ' Every input key is copied into m_dicResults here. Later steps read inputs such as
-      ' EingabeVolumenstrom, dp_Zul, Filter, Medium_Kuehlen and the temperatures back from
+      ' EingabeVolumenstrom, dp_Zul, Filter, Medium and the temperatures back from
       ' m_dicResults, so this copy has to come before the first calculation step.
       For Each sKey In i_oInput.Input.Keys
         m_dicResults.Add(sKey, i_oInput.Input.Item(sKey))
@@ -432,7 +432,7 @@ Namespace TopVent
       ' air.
       If m_bMischluftBerechnung Then
         oRegisterKuehlen.Calculate(m_dicResults.ValueDbl("V_Nenn"), m_dicResults.ValueDbl("T_Vorlauf_Kuehlen"), m_dicResults.ValueDbl("T_Ruecklauf_Kuehlen"),
-                                   CType(m_dicResults.Value("Medium_Kuehlen"), CCommon.EMedium),
+                                   CType(m_dicResults.Value("Medium"), CCommon.EMedium),
                                    m_dicResults.ValueDbl("T_Raumluft_Kuehlen"), m_dicResults.ValueDbl("Rh_Raumluft_Kuehlen"),
                                    m_dicResults.ValueDbl("T_Abluft_Kuehlen"),
                                    m_dicResults.ValueDbl("MindestAussenluftMenge"), m_dicResults.ValueDbl("T_Aussenluft_Kuehlen"),
@@ -442,7 +442,7 @@ Namespace TopVent
                                    "Wassermenge_Kuehlen", "Druckverlust_Kuehlen")
       Else
         oRegisterKuehlen.Calculate(m_dicResults.ValueDbl("V_Nenn"), m_dicResults.ValueDbl("T_Vorlauf_Kuehlen"), m_dicResults.ValueDbl("T_Ruecklauf_Kuehlen"),
-                                   CType(m_dicResults.Value("Medium_Kuehlen"), CCommon.EMedium),
+                                   CType(m_dicResults.Value("Medium"), CCommon.EMedium),
                                    m_dicResults.ValueDbl("T_Raumluft_Kuehlen"), m_dicResults.ValueDbl("Rh_Raumluft_Kuehlen"),
                                    m_dicResults.ValueDbl("T_Abluft_Kuehlen"), m_dicResults.ValueDbl("Volumenstrom"),
                                    m_dicResults.ValueDbl("Luftvolumenfaktor"), "T_Zuluft_Kuehlen", "Rh_Zuluft_Kuehlen_Nom", "Kuehlleistung",

@@ -118,7 +118,7 @@ Public Class CFCalculateGVBase
         AddDelimiter("Berechnung Lüftungswärmebedarf")
         ' Writes Lüftungswärmebedarf, which the transmission step reads next.
         Dim oLB As New Milazo.RenteRa.TopVentGas.CFLueftungswaermebedarfBase(m_dicResults, m_oData)
-        oLB.Calculate(m_dicResults.ValueDbl("Nennwärmeleistung"),
+        oLB.Calculate(m_dicResults.ValueDbl("Nennluftleistung"),
                       m_dicResults.ValueDbl("T_Raumluft_Heizen"),
                       m_dicResults.ValueDbl("T_Abluft_Heizen"),
                       m_dicResults.ValueDbl("Nennwärmeleistung"), "Lüftungswärmebedarf")
