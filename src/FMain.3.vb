@@ -414,6 +414,7 @@ Partial Public Class FMain
 
         m_oResults = m_oCalculate.GetResults()
         m_oFacGridOverview.FillOverview(m_eCurrentDevice, m_oResults)
+        FillOutput()
 
         ' Set only after the overview has been filled, so the technical data tab is selected only
         ' when the calculation succeeded.
@@ -669,7 +670,8 @@ Partial Public Class FMain
   End Sub
 
   Private Sub FillOutput()
-    If (Me.grdOverview.SelectedRows.Count > 0) Then
+    ' Mono raises SelectionChanged while the first row is added, before its cells hold values.
+    If (Me.grdOverview.SelectedRows.Count > 0) AndAlso Me.grdOverview.SelectedRows(0).Cells(0).Value IsNot Nothing Then
       ' The first grid column is read as the 1-based position of the result in m_oResults, so the
       ' grid must keep that column in the same order as the list. For example, a row whose first
       ' cell shows 3 maps to m_oResults(2).
