@@ -163,7 +163,11 @@ Partial Public Class FMain
         CFRessourcenmanager.GetInstance().SetLanguage(strLanguage)
 
     End Sub '-----------------------------------------------------------------------------------
+    ''' <summary>File name the caption shows, kept for a language switch.</summary>
+    Private m_strCaptionFileName As String = ""
+
     Private Sub SetCaption(ByVal i_strFileName As String)
+        m_strCaptionFileName = i_strFileName
         ' An empty file name gives the bare program title; otherwise the name is appended as
         ' "Title - 'name'".
         If i_strFileName.Length = 0 Then

@@ -68,6 +68,7 @@ Partial Public Class FMain
     cbSubLanguage.Visible = False
 
     UpdateLanguage()
+    SetCaption(m_strCaptionFileName)
 
     m_oFacGridOverview.UpdateLanguage()
 

@@ -4,6 +4,7 @@ Option Explicit On
 <System.Drawing.ToolboxBitmap(GetType(System.Windows.Forms.TabControl))> _
 Public Class UTabControl
     Inherits System.Windows.Forms.TabControl
+    Implements ILanguage
 
     Public Delegate Sub PaintDelegate(ByVal e As System.Windows.Forms.PaintEventArgs)
     Public Delegate Sub SizeChangedDelegate(ByVal e As System.EventArgs)
@@ -197,8 +198,31 @@ Public Class UTabControl
                 Catch oExc As Exception
                     Throw
                 End Try
+                ShowSelectedPage()
             End If
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Mono shows a page only when the selected index changes, so after adding or removing a page
+    ''' the selected one may stay hidden.
+    ''' </summary>
+    Private Sub ShowSelectedPage()
+        Dim nIndex As Integer = Me.SelectedIndex
+        Me.SelectedIndex = -1
+        Me.SelectedIndex = nIndex
+    End Sub
+
+    ''' <summary>
+    ''' Hidden pages are not among the controls, so they get the current language here.
+    ''' </summary>
+    Public Sub UpdateLanguage() Implements ILanguage.UpdateLanguage
+        For Each oTabPage As UTabPage In m_oList
+            If Not Me.Controls.Contains(oTabPage) Then
+                oTabPage.UpdateLanguage()
+                CHelper.UpdateLanguage(oTabPage.Controls)
+            End If
+        Next
     End Sub
 
     ''' <summary>
@@ -218,6 +242,7 @@ Public Class UTabControl
                 Me.m_bAddToList = False
                 Me.Controls.Remove(i_tpTabPage)
                 Me.m_bAddToList = True
+                ShowSelectedPage()
             End If
         End If
     End Sub

@@ -267,8 +267,9 @@ Public Class UTree
             If (Not thisNode.IsEnergyParent) Then
                 Dim device As CCommon.TDeviceDescription = thisNode.Device
                 Dim strEnergy As String = CCommon.EnergyToDescription(device.Energy)
+                Dim strAirHandling As String = CCommon.AirHandlingToDescription(device.AirHandling)
                 Dim strFamily As String = CCommon.FamiliyToDescription(device.Family)
-                m_strCurrentNode = String.Format("{0}\{1} {2}", strEnergy, strFamily, device.Description)
+                m_strCurrentNode = String.Format("{0}\{1}\{2} {3}", strEnergy, strAirHandling, strFamily, device.Description)
             End If
         End If
     End Sub
