@@ -178,16 +178,16 @@ Public Class CFGridOverview
         For Each oRow As DataGridViewRow In m_grdGrid.Rows
 
             ' Update fan speed text
-            If CType(oRow.Cells(CType(EColOverview.Drehzahl, Integer)).Value, String).Length > 0 Then
+            If Convert.ToString(oRow.Cells(CType(EColOverview.Drehzahl, Integer)).Value).Length > 0 Then
                 ' Only rows with a non-empty raw value get a text. An empty mask key stored ""
-                ' here.
+                ' here, a missing result Nothing.
                 Dim eFanSpeed As CCommon.EFanSpeed = CType(oRow.Cells(CType(EColOverview.Drehzahl, Integer)).Value, CCommon.EFanSpeed)
                 oRow.Cells(CType(EColOverview.DrehzahlText, Integer)).Value = CCommon.GetFanSpeedAsText(eFanSpeed)
             End If
 
 
             ' Update hints
-            Dim strHinweiseIds As String = CType(oRow.Cells(CType(EColOverview.HinweiseIds, Integer)).Value, String)
+            Dim strHinweiseIds As String = Convert.ToString(oRow.Cells(CType(EColOverview.HinweiseIds, Integer)).Value)
             ' Ids are ';'-separated with a trailing ';'. RemoveEmptyEntries drops the empty
             ' last part, so "3;7;" gives {"3", "7"}.
             If strHinweiseIds.Length > 0 Then

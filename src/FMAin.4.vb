@@ -40,8 +40,8 @@ Partial Public Class FMain
       Dim dValue1, dValue2 As Double
 
       ' Both cells must parse. If only one is numeric, the pair is compared as text.
-      If Double.TryParse(oGridRow1.Cells(m_nSortColumn).Value.ToString, dValue1) _
-        And Double.TryParse(oGridRow2.Cells(m_nSortColumn).Value.ToString, dValue2) Then
+      If Double.TryParse(Convert.ToString(oGridRow1.Cells(m_nSortColumn).Value), dValue1) _
+        And Double.TryParse(Convert.ToString(oGridRow2.Cells(m_nSortColumn).Value), dValue2) Then
         If dValue1 = dValue2 Then
           nResult = 0
         ElseIf dValue1 > dValue2 Then
@@ -50,15 +50,15 @@ Partial Public Class FMain
           nResult = -1
         End If
       Else
-        nResult = String.Compare(oGridRow1.Cells(m_nSortColumn).Value.ToString, _
-                                 oGridRow2.Cells(m_nSortColumn).Value.ToString)
+        nResult = String.Compare(Convert.ToString(oGridRow1.Cells(m_nSortColumn).Value), _
+                                 Convert.ToString(oGridRow2.Cells(m_nSortColumn).Value))
       End If
 
       ' The column 0 tie-break is not multiplied by the sort order, so equal rows keep the same
       ' relative order in both directions.
       If nResult = 0 Then
-        nResult = String.Compare(oGridRow1.Cells(0).Value.ToString, _
-                                 oGridRow2.Cells(0).Value.ToString)
+        nResult = String.Compare(Convert.ToString(oGridRow1.Cells(0).Value), _
+                                 Convert.ToString(oGridRow2.Cells(0).Value))
         Return nResult * 1
       Else
         Return nResult * m_nSortOrder
