@@ -85,7 +85,7 @@ Public Class CFOutputPDF
   Private Function GetURL(ByVal i_strFileName As String) As String
     Dim uriPDF As New Uri(i_strFileName)
 
-    Return String.Format("file:///{0}", uriPDF.AbsolutePath)
+    Return uriPDF.AbsoluteUri
   End Function
 
   Public Overrides Sub LockUpdates() Implements IOutput.LockUpdates

@@ -91,7 +91,8 @@ Public Class CFOutput
                         Return True
                     End If
 
-                    oOutput.RtbTextBox.SelectAll()
+                    ' Mono's SelectAll selects nothing after AppendText ended the text with a line break.
+                    oOutput.RtbTextBox.Select(0, oOutput.RtbTextBox.TextLength)
                     oOutput.RtbTextBox.Copy()
                     ' Resets the selection so the tab does not stay highlighted after copying.
                     oOutput.RtbTextBox.Select(0, 0)
