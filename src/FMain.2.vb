@@ -17,6 +17,9 @@ Partial Public Class FMain
         ' Runs before the prompt, so language and device are written even when the close is then
         ' cancelled.
         Me.SaveCurrentSettings()
+        ' Mono starts with Cancel set when an input box (an empty one, too) fails validation; only
+        ' the prompt below keeps the program open.
+        e.Cancel = False
         If m_bDirtyFlag Then
             Dim result As MsgBoxResult = MsgBox(CFRessourcenmanager.GetInstance().GetText("MsgProjektDatenSpeichern", CFRessourcenmanager.EResourceTypes.ResText), MsgBoxStyle.YesNo Or MsgBoxStyle.Question, CFRessourcenmanager.GetInstance().GetText("TitelProjektDatenSpeichern", CFRessourcenmanager.EResourceTypes.ResText))
             If result = MsgBoxResult.Yes Then
