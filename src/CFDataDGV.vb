@@ -127,7 +127,7 @@ Public Class CFDataDGV
 
 #Region " PUBLIC METHODES "
 
-    Public Overloads Function Value(ByVal i_strValue As String) As Object Implements IData.Value
+    Public Overridable Overloads Function Value(ByVal i_strValue As String) As Object Implements IData.Value
         Dim nIndex As Integer
         Try
             nIndex = GetIndex(Me.m_eGeraeteGroesse, Me.m_eRegisterTyp, Me.m_eFanSpeed)
