@@ -110,8 +110,8 @@ Public Class CFCalculateResults
     End Function
 
     ''' <summary>
-    ''' Hints gather in one list under "Hinweis". An empty id only makes sure that the list stands at
-    ''' its place in the order.
+    ''' Hints gather in one list under "Hinweis", each id once (two steps may check the same limit).
+    ''' An empty id only makes sure that the list stands at its place in the order.
     ''' </summary>
     Protected Sub AddHinweis(ByVal i_strHinweisId As String, ByVal ParamArray i_aroValues As Object())
         Dim lstHinweise As List(Of CHinweis) = TryCast(m_dicResults.Value(KEY_HINWEIS), List(Of CHinweis))
@@ -119,7 +119,7 @@ Public Class CFCalculateResults
             lstHinweise = New List(Of CHinweis)
             Add(KEY_HINWEIS, lstHinweise)
         End If
-        If i_strHinweisId.Length > 0 Then
+        If i_strHinweisId.Length > 0 AndAlso Not lstHinweise.Exists(Function(h) h.HinweisId = i_strHinweisId) Then
             lstHinweise.Add(New CHinweis(i_strHinweisId, i_aroValues))
         End If
     End Sub

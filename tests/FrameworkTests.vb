@@ -15,6 +15,7 @@ Public Class FrameworkTests
             AddDelimiter("Berechnung")
             AddHinweis("HinweisVolumenstromMin", "3100")
             AddHinweis("HinweisRWZ")
+            AddHinweis("HinweisVolumenstromMin", "3100")
         End Sub
     End Class
 
@@ -25,7 +26,7 @@ Public Class FrameworkTests
     End Function
 
     <Fact>
-    Public Sub Hints_GatherInOneListAtTheirPlace_AndReadWithoutValues()
+    Public Sub Hints_GatherOnceInOneListAtTheirPlace_AndReadWithoutValues()
         Dim dicResults As New CDictObject
         Dim oStep As New CStep(dicResults)
         oStep.Run()
