@@ -5,9 +5,10 @@ cd "$(dirname "$0")"
 export MONO_IOMAP=all
 dotnet build tests/MilazoRenteRa.Tests.vbproj -nologo -v q
 set +e
+out=$(mktemp)
 xvfb-run -a mono tests/bin/Debug/net48/xunit.console.exe \
-  tests/bin/Debug/net48/MilazoRenteRa.Tests.dll | tee /tmp/xunit.out
+  tests/bin/Debug/net48/MilazoRenteRa.Tests.dll | tee "$out"
 rc=${PIPESTATUS[0]}
-sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\), Skipped: \([0-9]*\).*/\1 \2 \3 \4/p' /tmp/xunit.out |
+sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\), Skipped: \([0-9]*\).*/\1 \2 \3 \4/p' "$out" |
   while read -r t e f s; do echo "$((t - e - f - s)) passed, $((e + f)) failed, $s skipped"; done
 exit $rc
