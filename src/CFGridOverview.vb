@@ -200,12 +200,17 @@ Public Class CFGridOverview
                     ' Create new hint
                     Dim oHinweis As CFCalculateResults.CHinweis = New CFCalculateResults.CHinweis()
                     oHinweis.HinweisId = strHinweisID
+                    ' A row filled from a result keeps its hints, whose texts carry their values.
+                    If TypeOf oRow.Tag Is List(Of CFCalculateResults.CHinweis) Then oHinweis = CType(oRow.Tag, List(Of CFCalculateResults.CHinweis)).Find(Function(o) o.HinweisId = strHinweisID)
                     ' Each text keeps a trailing ';', so two hints give "text3;text7;".
                     strHinweiseText &= oHinweis.Hinweis & ";"
                 Next
                 oRow.Cells(CType(EColOverview.HinweiseText, Integer)).Value = strHinweiseText
             End If
         Next
+
+        ' Mono repaints the header row only when asked to.
+        m_grdGrid.Invalidate()
 
     End Sub
 
@@ -237,10 +242,10 @@ Public Class CFGridOverview
 
         For Each oResult As CFCalculate.TResult In i_oResults
 
-            ' Add row
-            m_grdGrid.Rows.Add(oResult.nIndex, GetValue(oResult, i_arstrMask(1)), GetValue(oResult, i_arstrMask(2)), "",
+            ' Add row; its Tag keeps the hints with their values for UpdateLanguage
+            m_grdGrid.Rows(m_grdGrid.Rows.Add(oResult.nIndex, GetValue(oResult, i_arstrMask(1)), GetValue(oResult, i_arstrMask(2)), "",
                                GetValue(oResult, i_arstrMask(3)), GetValue(oResult, i_arstrMask(5)), GetValue(oResult, i_arstrMask(6)),
-                               GetValue(oResult, i_arstrMask(7)), GetValue(oResult, i_arstrMask(8)), "", GetHinweisIds(oResult))
+                               GetValue(oResult, i_arstrMask(7)), GetValue(oResult, i_arstrMask(8)), "", GetHinweisIds(oResult))).Tag = oResult.oResults.Value("Hinweis")
 
             ' Regard WSB_Montage for TopVent Smart Gas
             Dim oDevice As CCommon.TDeviceDescription = CType(oResult.oInput.Input.Value("Device"), CCommon.TDeviceDescription)

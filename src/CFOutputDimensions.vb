@@ -41,7 +41,7 @@ Partial Public Class CFOutputDimensions
 
     ''' <summary>
     ''' Shows the dimension drawing of the unit type. The image reaches the read-only box through
-    ''' the clipboard, as the HX diagram does.
+    ''' the clipboard, as the HX diagram does; the user's clipboard data is put back after.
     ''' </summary>
     Public Function FillData(ByVal i_oResult As CFCalculate.TResult, ByVal i_eSubLanguage As CFRessourcenmanager.ESubLanguage) As Boolean Implements IOutput.FillData
         Me.m_oResult = i_oResult
@@ -51,6 +51,14 @@ Partial Public Class CFOutputDimensions
             Dim strImage As String = CFDataCommon.GetImage(device.Family, CStr(i_oResult.oResults.Value("Gtyp")))
             Dim oImage As Image = CFRessourcenmanager.GetInstance().Image(strImage)
 
+            ' Keep what the user copied: take its data before the paste and put it back after.
+            Dim oUserData As New DataObject()
+            Dim oClipboard As IDataObject = Clipboard.GetDataObject()
+            For Each strFormat As String In oClipboard.GetFormats(False)
+                ' Text follows from UnicodeText; set as well, Mono keeps its ANSI copy for both.
+                If strFormat <> DataFormats.Text Then oUserData.SetData(strFormat, oClipboard.GetData(strFormat))
+            Next
+
             Clipboard.Clear()
             Clipboard.SetImage(oImage)
             m_rtbText.ReadOnly = False
@@ -58,6 +66,7 @@ Partial Public Class CFOutputDimensions
                 m_rtbText.Paste()
             End If
             m_rtbText.ReadOnly = True
+            Clipboard.SetDataObject(oUserData, True)
 
         Catch ex As Exception
             AddNotImplemented()

@@ -4,9 +4,11 @@
 Public Class CHelper
 
     ''' <summary>
-    ''' Applies the current language to every control of the form.
+    ''' Applies the current language to the form's title, when it is an ILanguage, and to every
+    ''' control of the form.
     ''' </summary>
     Public Shared Sub UpdateLanguage(ByVal i_frmForm As Form)
+        If TypeOf i_frmForm Is ILanguage Then CType(i_frmForm, ILanguage).UpdateLanguage()
         UpdateLanguage(i_frmForm.Controls)
     End Sub
 

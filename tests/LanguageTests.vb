@@ -42,7 +42,7 @@ Public Class LanguageTests
     End Sub
 
     <Fact>
-    Public Sub TextsWithPlaceholders_FormatInGermanAndEnglish()
+    Public Sub TextsWithPlaceholders_Format_AndDialogsTakeTheirTitle()
         Dim oRes As CFRessourcenmanager = CFRessourcenmanager.GetInstance()
         Dim eLanguageBefore As CFRessourcenmanager.ESprache = oRes.GetLanguage()
         Try
@@ -51,7 +51,11 @@ Public Class LanguageTests
                 Assert.Contains("-12", String.Format(oRes.GetText("LblValueRange", CFRessourcenmanager.EResourceTypes.ResText), "-12", "15"))
                 Assert.Contains("Halle 3", String.Format(oRes.GetText("ProjektDaten", CFRessourcenmanager.EResourceTypes.ResOutputProjectData), "Halle 3", "P-42", "", ""))
             Next
-            Assert.NotEqual(oRes.GetText("MnuDatei", CFRessourcenmanager.EResourceTypes.ResText), "MnuDatei")
+            ' A dialog takes its own title in the language, as its Load does.
+            Using oDialog As New FProjectData()
+                CHelper.UpdateLanguage(oDialog)
+                Assert.Equal(oRes.GetText("FrmProjectData", CFRessourcenmanager.EResourceTypes.ResText), oDialog.Text)
+            End Using
         Finally
             oRes.SetLanguage(eLanguageBefore)
         End Try

@@ -15,10 +15,21 @@ Public Class MainWindowTests
         Return artb(6)
     End Function
 
+    Private Shared Function NewGrid() As DataGridView
+        Dim grdGrid As New DataGridView() With {.AllowUserToAddRows = False}
+        For i As Integer = 0 To 10
+            grdGrid.Columns.Add("c" & i, "")
+        Next
+        Return grdGrid
+    End Function
+
     <Fact>
     Public Sub Dimensions_ShowTheDrawingOfTheUnitType_OrSaySoWhereThereIsNone()
         Dim tResult As CFCalculate.TResult = TestInput.Calculate(TestInput.Create(TestInput.Device(CCommon.EFamilies.TopVent, CCommon.ETopVentDeviceTypes.TH)))(0)
+        ' The drawing goes through the clipboard; what the user copied stays there.
+        Clipboard.SetText("5500 m³/h")
         Assert.DoesNotContain(NotImplementedText(), FillOutput(tResult).Text)
+        Assert.Equal("5500 m³/h", Clipboard.GetText())
 
         tResult.oResults.SetValue("Gtyp", "XX-0")
         Assert.Contains(NotImplementedText(), FillOutput(tResult).Text)
@@ -26,10 +37,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub Grid_TakesResultsWithEmptyCells()
-        Dim grdGrid As New DataGridView() With {.AllowUserToAddRows = False}
-        For i As Integer = 0 To 10
-            grdGrid.Columns.Add("c" & i, "")
-        Next
+        Dim grdGrid As DataGridView = NewGrid()
         Dim oInput As CFInput = TestInput.Create(TestInput.Device(CCommon.EFamilies.TopVent, CCommon.ETopVentDeviceTypes.TH))
         Dim tResult As New CFCalculate.TResult(1, oInput, New CDictObject())
         Dim oGrid As New CFGridOverview(grdGrid)
@@ -37,6 +45,23 @@ Public Class MainWindowTests
         Assert.True(oGrid.FillOverview(CType(oInput.Input.Value("Device"), CCommon.TDeviceDescription), New List(Of CFCalculate.TResult) From {tResult}))
         oGrid.UpdateLanguage()
         Assert.Equal(1, grdGrid.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub Grid_NotesKeepTheValuesOfTheirHints_AfterALanguageSwitch()
+        Dim grdGrid As DataGridView = NewGrid()
+        Dim oInput As CFInput = TestInput.Create(TestInput.Device(CCommon.EFamilies.TopVent, CCommon.ETopVentDeviceTypes.TH))
+        oInput.Input.SetValue("dp_Zul", 100.0)
+        Dim lstResults As List(Of CFCalculate.TResult) = TestInput.Calculate(oInput)
+        Dim oGrid As New CFGridOverview(grdGrid)
+
+        oGrid.FillOverview(CType(oInput.Input.Value("Device"), CCommon.TDeviceDescription), lstResults)
+        oGrid.UpdateLanguage()
+
+        ' TH-6A: "... calculated with max. 71.0 Pa", as the technical data tab shows it.
+        Dim oHinweis As CFCalculateResults.CHinweis = CType(lstResults(0).oResults.Value("Hinweis"), List(Of CFCalculateResults.CHinweis)).Single()
+        Assert.Contains("71", oHinweis.Hinweis)
+        Assert.Equal(oHinweis.Hinweis & ";", grdGrid.Rows(0).Cells(9).Value)
     End Sub
 
 End Class
