@@ -125,6 +125,8 @@ Implements ICalculate
                 nAntifreez = 25
             Case CCommon.EMedium.EthyleneGlycol30
                 nAntifreez = 30
+            Case CCommon.EMedium.EthyleneGlycol35
+                nAntifreez = 35
         End Select
 
         Dim strVR As String

@@ -3,7 +3,7 @@
 ' - Keys: the series ("VR MINI", "VR2", "VR3" for the TV-2, TV-4, TV-5 columns of CFDataTV), the
 '   airflow of each speed (V_Input of CFDataTV), the room temperatures of CCommon.GetTRaumList_TV,
 '   the flow/return pairs of CCommon.GetFlowReturnList_TV, and the antifreeze shares
-'   CFCalculateTVBase looks up for MEDIUM_LIST_TV (0, 25, 30; it looks 35 % up as 0).
+'   CFCalculateTVBase looks up for MEDIUM_LIST_TV (0, 25, 30, 35).
 ' - Capacity: coil UA = 0.22 kW/K per litre of coil water content (Wasserinhalt_Register of
 '   CFDataTV), the mean of the seven TopVent coils of CFRegisterBaseTopVent at 60/40 °C and 15 °C
 '   air in (their UA over the mean water-to-air temperature difference, per litre of the TH/TC
@@ -118,7 +118,7 @@ Public Class CFDataTVraw
   ''' <summary>
   ''' Antifreeze shares [%] that CFCalculateTVBase looks up for the media of MEDIUM_LIST_TV.
   ''' </summary>
-  Private Shared ReadOnly ANTIFREEZ() As Integer = {0, 25, 30}
+  Private Shared ReadOnly ANTIFREEZ() As Integer = {0, 25, 30, 35}
 
   ''' <summary>
   ''' Coil UA [kW/K] per litre of water content, and the pressure-drop factor (top of the file).

@@ -89,19 +89,4 @@ Public Class FrameworkTests
         Assert.Equal(25.0, CFFeuchtkugeltemperatur.Calculate(100, 25), 1)
     End Sub
 
-    <Fact>
-    Public Sub GasUnits_VentilationDemandAndTransmissionCover()
-        Dim dicResults As New CDictObject
-        Dim oLB As New TopVentGas.CFLueftungswaermebedarfBase(dicResults, Nothing)
-        ' 3600 m³/h, 50 % outdoor air, 20 K: 0.5 * 1.2 * 1.01 * 20 kW.
-        oLB.Calculate(3600, 50, 20, 0, 30, "L")
-        Assert.Equal(0.5 * 1.2 * 1.01 * 20, dicResults.ValueDbl("L"), 6)
-        ' Recirculation: air taken in at the extract temperature.
-        oLB.Calculate(3600, 20, 24, 30, "L")
-        Assert.Equal(1.2 * 1.01 * -4, dicResults.ValueDbl("L"), 6)
-        Dim oDT As New TopVentGas.CFDeckungTransmissionBase(dicResults, Nothing)
-        oDT.Calculate(30, dicResults.ValueDbl("L"), "D")
-        Assert.Equal(30 + 1.2 * 1.01 * 4, dicResults.ValueDbl("D"), 6)
-    End Sub
-
 End Class

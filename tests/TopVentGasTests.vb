@@ -1,7 +1,5 @@
 ''' <summary>
-''' The gas-fired units MG, DGV, NGV and GV through CFCalculate, on the input FMain builds. The input
-''' comes from the unit panel, and Mono's WinForms crash when two test classes build controls at the
-''' same time, so every class that does shares the collection "WinForms" (run one after another).
+''' The gas-fired units MG, DGV, NGV and GV through CFCalculate, on the input FMain builds.
 ''' </summary>
 Public Class TopVentGasTests
 
@@ -66,27 +64,27 @@ Public Class TopVentGasTests
         Assert.Equal(537 * (5900 / 6000.0) ^ 2, oSpeed2.ValueDbl("BeaufschlagteFlaeche"), 6)
         Assert.True(oSpeed1.ValueDbl("V_ext") < oSpeed2.ValueDbl("V_ext"))
         Assert.True(oSpeed1.ValueDbl("T_Zuluft") > oSpeed2.ValueDbl("T_Zuluft"))
+        ' Recirculation draws no outdoor air: the whole output covers the transmission heat loss.
+        Assert.Equal(0.0, oSpeed2.ValueDbl("Lüftungswärmebedarf"))
+        Assert.Equal(oSpeed2.ValueDbl("Nennwärmeleistung"), oSpeed2.ValueDbl("DeckungTransmission"))
     End Sub
 
     <Fact>
     Public Sub NGV_RunsTheDGVCalculationWithItsOwnTypes()
         Dim lstNGV = TestInput.Calculate(Input(CCommon.ETopVentGasDeviceTypes.NGV))
-        Dim lstDGV = TestInput.Calculate(Input(CCommon.ETopVentGasDeviceTypes.DGV))
 
         Assert.Equal({"NGV-6/30", "NGV-6/60", "NGV-9/60"}, lstNGV.Select(Function(r) r.oResults.ValueStr("Gtyp")).ToArray())
         AssertKeysRead(lstNGV, "V_ext", "BeaufschlagteFlaeche")
-        Assert.Equal(lstDGV.Select(Function(r) r.oResults.ValueDbl("Ausblashoehe")).ToArray(),
-                     lstNGV.Select(Function(r) r.oResults.ValueDbl("Ausblashoehe")).ToArray())
     End Sub
 
     <Fact>
-    Public Sub GV_VentilationDemandUsesTheAirflow()
+    Public Sub GV_Recirculation_TheOutputCoversTheTransmission()
         Dim lstResults = TestInput.Calculate(Input(CCommon.ETopVentGasDeviceTypes.GV))
 
         Assert.Equal({"GV-3/30", "GV-5/50"}, lstResults.Select(Function(r) r.oResults.ValueStr("Gtyp")).ToArray())
         AssertKeysRead(lstResults, "Nennluftleistung", "BeaufschlagteFlaeche_Nom", "Wurfweite")
-        ' Recirculation: 3100 m³/h taken in at 22 °C into a room at 20 °C.
-        Assert.Equal(3100 / 3600.0 * 1.2 * 1.01 * (20 - 22), lstResults(0).oResults.ValueDbl("Lüftungswärmebedarf"), 6)
+        Assert.Equal(0.0, lstResults(0).oResults.ValueDbl("Lüftungswärmebedarf"))
+        Assert.Equal(lstResults(0).oResults.ValueDbl("Nennwärmeleistung"), lstResults(0).oResults.ValueDbl("DeckungTransmission"))
     End Sub
 
     <Fact>

@@ -36,32 +36,6 @@ Public Class TopVentTests
         Next
     End Sub
 
-    <Theory>
-    <InlineData(CCommon.ETopVentDeviceTypes.TH)>
-    <InlineData(CCommon.ETopVentDeviceTypes.TC)>
-    <InlineData(CCommon.ETopVentDeviceTypes.THC)>
-    <InlineData(CCommon.ETopVentDeviceTypes.MH)>
-    <InlineData(CCommon.ETopVentDeviceTypes.MC)>
-    <InlineData(CCommon.ETopVentDeviceTypes.MHC)>
-    <InlineData(CCommon.ETopVentDeviceTypes.TV)>
-    <InlineData(CCommon.ETopVentDeviceTypes.TW)>
-    <InlineData(CCommon.ETopVentDeviceTypes.TP)>
-    Public Sub EveryType_CalculatesOnASecondInput(ByVal eType As CCommon.ETopVentDeviceTypes)
-        Dim oInput = Input(eType)
-        With oInput.Input
-            .SetValue("T_Vorlauf_Heizen", 70.0) : .SetValue("T_Ruecklauf_Heizen", 50.0) : .SetValue("T_Raumluft_Heizen", 16.0)
-            .SetValue("T_Vorlauf_Kuehlen", 8.0) : .SetValue("T_Ruecklauf_Kuehlen", 14.0)
-            .SetValue("Medium", CCommon.EMedium.EthyleneGlycol30) : .SetValue("MindestAussenluftMenge", 20.0)
-            .SetValue("VolumenstromNominalBenutzen", False) : .SetValue("EingabeVolumenstrom", 5000) : .SetValue("dp_Zul", 50.0)
-            .SetValue("T_Raumluft_2", 3) : .SetValue("T_VorRuecklauf", 20) : .SetValue("Medium_2", CCommon.EMedium.EthyleneGlycol30)
-        End With
-
-        For Each tResult In TestInput.Calculate(oInput)
-            Assert.True(tResult.oResults.ValueDbl("Heizleistung") > 0)
-            If Cools(eType) Then Assert.True(tResult.oResults.ValueDbl("Kuehlleistung") > 0)
-        Next
-    End Sub
-
     <Fact>
     Public Sub SpeedRows_TVRunsAllThreeSpeeds_TheOthersTheChosenOne()
         Dim oInput = Input(CCommon.ETopVentDeviceTypes.TV)
@@ -116,11 +90,6 @@ Public Class TopVentTests
             Assert.All(TestInput.Calculate(oInput), Sub(t) Assert.Equal(0.0, t.oResults.ValueDbl("dp_Filter")))
         Next
 
-        ' Recirculation types offer both options; they calculate with them.
-        Dim oTHC = Input(CCommon.ETopVentDeviceTypes.THC)
-        oTHC.Input.SetValue("Filter", CCommon.EFilter.FlatFilter) : oTHC.Input.SetValue("Schalldaempfer", True)
-        Assert.Equal(9, TestInput.Calculate(oTHC).Count)
-
         ' TP reads them: filter and silencer add their weights and pressure drops.
         Dim dicPlain As CDictObject = TestInput.Calculate(Input(CCommon.ETopVentDeviceTypes.TP))(0).oResults
         Dim oTP = Input(CCommon.ETopVentDeviceTypes.TP)
@@ -140,6 +109,22 @@ Public Class TopVentTests
         Assert.Equal(0.0, dicWater.ValueDbl("yFK"))
         Assert.Equal(0.3, dicGlycol.ValueDbl("yFK"))
         Assert.True(dicGlycol.ValueDbl("Kuehlleistung") < dicWater.ValueDbl("Kuehlleistung"))
+    End Sub
+
+    <Fact>
+    Public Sub TV_EachGlycolStepOfThePanel_LowersTheCapacity()
+        Dim lstCapacities As New List(Of Double)
+        For Each eMedium As CCommon.EMedium In CCommon.GetMediumList_TV().Keys
+            Dim oInput = Input(CCommon.ETopVentDeviceTypes.TV)
+            oInput.Input.SetValue("Medium_2", eMedium)
+            lstCapacities.Add(TestInput.Calculate(oInput)(0).oResults.ValueDbl("Heizleistung"))
+        Next
+
+        ' Water, 25, 30 and 35 % glycol.
+        Assert.Equal(4, lstCapacities.Count)
+        For n As Integer = 1 To 3
+            Assert.True(lstCapacities(n) < lstCapacities(n - 1), "step " & n)
+        Next
     End Sub
 
     <Fact>

@@ -14,10 +14,10 @@ Namespace TopVentGas
         End Sub
 
         ''' <summary>
-        ''' Recirculation: the air comes in at the extract temperature.
+        ''' Recirculation: the unit draws no outdoor air (outdoor share 0), so the demand is 0.
         ''' </summary>
         Public Sub Calculate(ByVal V As Double, ByVal T_Raum As Double, ByVal T_Abluft As Double, ByVal Q As Double, ByVal i_strLueftungswaermebedarf As String)
-            Calculate(V, 100, T_Raum, T_Abluft, Q, i_strLueftungswaermebedarf)
+            Calculate(V, 0, T_Raum, T_Abluft, Q, i_strLueftungswaermebedarf)
         End Sub
 
         ''' <summary>
