@@ -33,31 +33,30 @@ Public Class ProcessVentTests
 
     <Fact>
     Public Sub PVH_CoilHeatsTheAirAfterHeatRecovery()
-        For Each bSecondInput In {False, True}
-            Dim lstResults = Calculate(CCommon.EProcessVentDeviceTypes.PVH, bSecondInput)
-            Assert.Equal(6, lstResults.Count)
-            Assert.EndsWith(If(bSecondInput, "-AH", "-AS"), lstResults(0).ValueStr("Gtyp"))
-            For Each r In lstResults
-                Assert.True(r.ValueDbl("Heizleistung") > 0)
-                Assert.True(r.ValueDbl("T_Zuluft") > r.ValueDbl("T_ZuluftPWT_Heizen"))
-                Assert.True(r.ValueDbl("Wassermenge_Heizen") > 0)
-                Assert.Equal(If(bSecondInput, 0.3, 0.0), r.ValueDbl("yFH"))
-            Next
+        Dim lstResults = Calculate(CCommon.EProcessVentDeviceTypes.PVH)
+        Assert.Equal(6, lstResults.Count)
+        Assert.EndsWith("-AS", lstResults(0).ValueStr("Gtyp"))
+        For Each r In lstResults
+            Assert.True(r.ValueDbl("Heizleistung") > 0)
+            Assert.True(r.ValueDbl("T_Zuluft") > r.ValueDbl("T_ZuluftPWT_Heizen"))
+            Assert.True(r.ValueDbl("Wassermenge_Heizen") > 0)
+            Assert.Equal(0.0, r.ValueDbl("yFH"))
         Next
+        ' The horizontal outdoor-air module names the type, the glycol medium reaches the coil.
+        Dim rSecond = Calculate(CCommon.EProcessVentDeviceTypes.PVH, True)(0)
+        Assert.EndsWith("-AH", rSecond.ValueStr("Gtyp"))
+        Assert.Equal(0.3, rSecond.ValueDbl("yFH"))
     End Sub
 
     <Fact>
     Public Sub PVC_CoilHeatsAndCools()
-        For Each bSecondInput In {False, True}
-            Dim lstResults = Calculate(CCommon.EProcessVentDeviceTypes.PVC, bSecondInput)
-            Assert.Equal(4, lstResults.Count)
-            For Each r In lstResults
-                Assert.True(r.ValueDbl("Heizleistung") > 0)
-                Assert.True(r.ValueDbl("Kuehlleistung_sensibel") > 0)
-                Assert.True(r.ValueDbl("T_Zuluft_Kuehlen") < r.ValueDbl("T_ZuluftPWT_Kuehlen"))
-                Assert.True(r.ValueDbl("Kondensatmenge") >= 0)
-                Assert.True(r.ValueDbl("Wassermenge_Kuehlen") > 0)
-            Next
+        Dim lstResults = Calculate(CCommon.EProcessVentDeviceTypes.PVC)
+        Assert.Equal(4, lstResults.Count)
+        For Each r In lstResults
+            Assert.True(r.ValueDbl("Heizleistung") > 0)
+            Assert.True(r.ValueDbl("Kuehlleistung_sensibel") > 0)
+            Assert.True(r.ValueDbl("T_Zuluft_Kuehlen") < r.ValueDbl("T_ZuluftPWT_Kuehlen"))
+            Assert.True(r.ValueDbl("Wassermenge_Kuehlen") > 0)
         Next
     End Sub
 

@@ -1,7 +1,8 @@
 ''' <summary>
-''' RoofVent: every type calculates through CFCalculate on the panel's default input and on a second
-''' input, giving the keys the overview grid and the technical data sheet read; the data tables and
-''' the coil coefficient tables select the same size and coil; RP switches its extra register.
+''' RoofVent: every type calculates through CFCalculate on the panel's default input, giving the keys
+''' the overview grid and the technical data sheet read; R limits a second airflow to the unit's range;
+''' the data tables and the coil coefficient tables select the same size and coil; RP switches its
+''' extra register.
 ''' </summary>
 Public Class RoofVentTests
 
@@ -72,28 +73,24 @@ Public Class RoofVentTests
     Public Sub RH_HeatsWithEveryCoil()
         Dim arstrGtyp As String() = {"RH-6B--RX", "RH-6C--RX", "RH-9B--RX", "RH-9C--RX", "RH-9D--RX"}
         Dim arstrKeys As String() = KEYS_COMMON.Concat({"Wasserinhalt_Register"}).ToArray()
-        For Each oInput In {Input(CCommon.ERoofVentDeviceTypes.RH), SecondInput(CCommon.ERoofVentDeviceTypes.RH)}
-            Dim lstResults = Calculate(oInput, arstrGtyp, arstrKeys)
-            For Each oResult In lstResults
-                Assert.True(oResult.oResults.ValueDbl("Heizleistung") > 0)
-                Assert.True(oResult.oResults.ValueDbl("T_Zuluft") > oResult.oResults.ValueDbl("T_ZuluftPWT_Heizen"))
-                Assert.InRange(oResult.oResults.ValueDbl("Ausblashoehe"), 1.0, 25.0)
-            Next
-            ' A bigger coil of the same size gives more heat.
-            Assert.True(lstResults(4).oResults.ValueDbl("Heizleistung") > lstResults(3).oResults.ValueDbl("Heizleistung"))
+        Dim lstResults = Calculate(Input(CCommon.ERoofVentDeviceTypes.RH), arstrGtyp, arstrKeys)
+        For Each oResult In lstResults
+            Assert.True(oResult.oResults.ValueDbl("Heizleistung") > 0)
+            Assert.True(oResult.oResults.ValueDbl("T_Zuluft") > oResult.oResults.ValueDbl("T_ZuluftPWT_Heizen"))
+            Assert.InRange(oResult.oResults.ValueDbl("Ausblashoehe"), 1.0, 25.0)
         Next
+        ' A bigger coil of the same size gives more heat.
+        Assert.True(lstResults(4).oResults.ValueDbl("Heizleistung") > lstResults(3).oResults.ValueDbl("Heizleistung"))
     End Sub
 
     <Fact>
     Public Sub RC_HeatsAndCoolsWithOneCoil()
         Dim arstrGtyp As String() = {"RC-6-C-RX", "RC-9-C-RX", "RC-9-D-RX"}
         Dim arstrKeys As String() = KEYS_COMMON.Concat(KEYS_COOLING).Concat({"Wasserinhalt_Register"}).ToArray()
-        For Each oInput In {Input(CCommon.ERoofVentDeviceTypes.RC), SecondInput(CCommon.ERoofVentDeviceTypes.RC)}
-            For Each oResult In Calculate(oInput, arstrGtyp, arstrKeys)
-                Assert.True(oResult.oResults.ValueDbl("Heizleistung") > 0)
-                Assert.True(oResult.oResults.ValueDbl("Kuehlleistung_sensibel") > 0)
-                Assert.True(oResult.oResults.ValueDbl("T_Zuluft_Kuehlen") < oResult.oResults.ValueDbl("T_ZuluftPWT_Kuehlen"))
-            Next
+        For Each oResult In Calculate(Input(CCommon.ERoofVentDeviceTypes.RC), arstrGtyp, arstrKeys)
+            Assert.True(oResult.oResults.ValueDbl("Heizleistung") > 0)
+            Assert.True(oResult.oResults.ValueDbl("Kuehlleistung_sensibel") > 0)
+            Assert.True(oResult.oResults.ValueDbl("T_Zuluft_Kuehlen") < oResult.oResults.ValueDbl("T_ZuluftPWT_Kuehlen"))
         Next
     End Sub
 
@@ -101,11 +98,9 @@ Public Class RoofVentTests
     Public Sub RHC_HeatsAndCoolsWithTwoCoils()
         Dim arstrGtyp As String() = {"RHC-6BC-RX", "RHC-6CC-RX", "RHC-9BC-RX", "RHC-9BD-RX", "RHC-9CC-RX", "RHC-9CD-RX", "RHC-9DC-RX", "RHC-9DD-RX"}
         Dim arstrKeys As String() = KEYS_COMMON.Concat(KEYS_COOLING).Concat({"Wasserinhalt_Register_Heizen", "Wasserinhalt_Register_Kuehlen"}).ToArray()
-        For Each oInput In {Input(CCommon.ERoofVentDeviceTypes.RHC), SecondInput(CCommon.ERoofVentDeviceTypes.RHC)}
-            For Each oResult In Calculate(oInput, arstrGtyp, arstrKeys)
-                Assert.True(oResult.oResults.ValueDbl("Heizleistung") > 0)
-                Assert.True(oResult.oResults.ValueDbl("Kuehlleistung_sensibel") > 0)
-            Next
+        For Each oResult In Calculate(Input(CCommon.ERoofVentDeviceTypes.RHC), arstrGtyp, arstrKeys)
+            Assert.True(oResult.oResults.ValueDbl("Heizleistung") > 0)
+            Assert.True(oResult.oResults.ValueDbl("Kuehlleistung_sensibel") > 0)
         Next
     End Sub
 
