@@ -54,7 +54,8 @@ Partial Public Class CFOutputDimensions
             ' Keep what the user copied: take its data before the paste and put it back after.
             Dim oUserData As New DataObject()
             Dim oClipboard As IDataObject = Clipboard.GetDataObject()
-            For Each strFormat As String In oClipboard.GetFormats(False)
+            ' An empty clipboard has no data object; it is left empty again after the paste.
+            For Each strFormat As String In If(oClipboard Is Nothing, New String() {}, oClipboard.GetFormats(False))
                 ' Text follows from UnicodeText; set as well, Mono keeps its ANSI copy for both.
                 If strFormat <> DataFormats.Text Then oUserData.SetData(strFormat, oClipboard.GetData(strFormat))
             Next

@@ -30,6 +30,10 @@ Public Class MainWindowTests
         Clipboard.SetText("5500 m³/h")
         Assert.DoesNotContain(NotImplementedText(), FillOutput(tResult).Text)
         Assert.Equal("5500 m³/h", Clipboard.GetText())
+        ' An empty clipboard gets the drawing too, and is empty again after it.
+        Clipboard.Clear()
+        Assert.DoesNotContain(NotImplementedText(), FillOutput(tResult).Text)
+        Assert.Null(Clipboard.GetDataObject())
 
         tResult.oResults.SetValue("Gtyp", "XX-0")
         Assert.Contains(NotImplementedText(), FillOutput(tResult).Text)
