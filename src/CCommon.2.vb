@@ -127,9 +127,10 @@ Public Class CFInOut
         Try
             'Serialize this class:
             Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
-            Dim fs As System.IO.FileStream = System.IO.File.Create(i_strFileName)
-            bf.Serialize(fs, Me)
-            fs.Close()
+            Using fs As System.IO.FileStream = System.IO.File.Create(i_strFileName)
+                bf.Serialize(fs, Me)
+                fs.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -139,14 +140,18 @@ Public Class CFInOut
     Public Function LoadBinary(ByVal i_strFileName As String) As Boolean
         Try
 
-            Dim fs As New FileStream(i_strFileName, _
-                    FileMode.Open)
+            Using fs As New FileStream(i_strFileName, _
+                        FileMode.Open)
 
-            Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+                Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
 
-            Dim oFac As New CFInOut()
-            oFac = bf.Deserialize(fs)
-            fs.Close()
+                Dim oFac As New CFInOut()
+                oFac = bf.Deserialize(fs)
+                fs.Close()
+
+                FacInputData = oFac.FacInputData
+                FacProjectData = oFac.FacProjectData
+            End Using
 
             Return True
         Catch ex As Exception
@@ -156,11 +161,12 @@ Public Class CFInOut
 
     Public Function Save(ByVal i_strFileName As String) As Boolean
         Try
-            Dim sWriter As New System.IO.StreamWriter(i_strFileName)
-            Dim oSerializer As New System.Xml.Serialization. _
-            XmlSerializer(Me.GetType())
-            oSerializer.Serialize(sWriter, Me)
-            sWriter.Close()
+            Using sWriter As New System.IO.StreamWriter(i_strFileName)
+                Dim oSerializer As New System.Xml.Serialization. _
+                XmlSerializer(Me.GetType())
+                oSerializer.Serialize(sWriter, Me)
+                sWriter.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -170,20 +176,21 @@ Public Class CFInOut
     Public Function Load(ByVal i_strFileName As String) As Boolean
         Try
             ' Create an XmlSerializer
-            Dim sReader As New _
-            System.IO.StreamReader(i_strFileName)
+            Using sReader As New _
+                System.IO.StreamReader(i_strFileName)
 
-            Dim oSerializer As _
-            New System.Xml.Serialization.XmlSerializer(Me.GetType())
+                Dim oSerializer As _
+                New System.Xml.Serialization.XmlSerializer(Me.GetType())
 
-            Dim oFac As New CFInOut()
+                Dim oFac As New CFInOut()
 
-            ' Use the serializer to hydrate our new class object
-            oFac = oSerializer.Deserialize(sReader)
-            sReader.Close()
+                ' Use the serializer to hydrate our new class object
+                oFac = oSerializer.Deserialize(sReader)
+                sReader.Close()
 
-            FacInputData = oFac.FacInputData
-            FacProjectData = oFac.FacProjectData
+                FacInputData = oFac.FacInputData
+                FacProjectData = oFac.FacProjectData
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -251,6 +258,7 @@ Public Class CFProjectData
 #End Region
 
 #Region "Internal Classes:"
+    <Serializable> _
     Public Class CFProjektInfo
 #Region "Member Variables:"
         Private m_strName As String = ""
@@ -307,6 +315,7 @@ Public Class CFProjectData
 #End Region
 
 #Region "Internal Classes:"
+    <Serializable> _
     Public Class CFAdresse
 
 #Region "Member Variables:"
