@@ -378,6 +378,7 @@ Public Class CCommon
                If strFullPath.Length = 0 Then Return
                Dim astrParts() As String
                astrParts = Split(strFullPath, "\")
+               If astrParts.Length < 2 Then Return
 
                ' Energy and air handling may come back as -1. They then match no entry below and
                ' Valid stays False.
@@ -392,6 +393,7 @@ Public Class CCommon
                    ' Only the first two space-separated words are used, so model descriptions
                    ' must not contain spaces.
                    Dim astrFamilyDeviceName As String() = Split(astrParts(2), " ")
+                   If astrFamilyDeviceName.Length < 2 Then Return
                    Dim eFamily As EFamilies = CCommon.DescriptionToFamiliy(astrFamilyDeviceName(0))
                    ' When nothing matches, m_oDevice keeps the zero value of each enum and unit
                    ' type 0. Those look like an ordinary selection, so check Valid before reading
