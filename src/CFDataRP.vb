@@ -165,7 +165,7 @@ Public Class CFDataRP
         {"Lp_FOL_Nom", New Object() {56, 55, 55}},
         {"ED_SD_FOL", New Object() {9, 9, 9}},
         {"kp_ZUL", New Object() {0.0105, 0.0167, 0.0167}},
-        {"kp_FOL", New Object() {0.0105, 0.0105, 0.0167}},
+        {"kp_FOL", New Object() {0.0105, 0.0167, 0.0167}},
         {"Schalldruckpegel_WP", New Object() {58, 58, 58}},
         {"Anschlussleistung", New Object() {4.6, 8.6, 8.6}},
         {"Stromaufnahme_max", New Object() {7.8, 14.4, 14.4}},
