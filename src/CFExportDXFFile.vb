@@ -186,10 +186,10 @@ Public Class CFExportDXFFile
         ' An image counts as missing both when the lookup returns Nothing and when it throws.
         imgRC = CFRessourcenmanager.GetInstance().Image(cFileResource.strImage)
         If IsNothing(imgRC) Then
-          dicMissingImages.Add(cFileResource.strTyp, cFileResource.strImage)
+          If dicMissingImages.ContainsKey(cFileResource.strTyp) = False Then dicMissingImages.Add(cFileResource.strTyp, cFileResource.strImage)
         End If
       Catch ex As Exception
-        dicMissingImages.Add(cFileResource.strTyp, cFileResource.strImage)
+        If dicMissingImages.ContainsKey(cFileResource.strTyp) = False Then dicMissingImages.Add(cFileResource.strTyp, cFileResource.strImage)
       End Try
     Next
 
