@@ -833,10 +833,10 @@ Public Class CFOutputTechnicalData
         AddIdTextWithValue("TechDataFlaeche", "BeaufschlagteFlaeche", CFormatHelper.EStdFormat.VNenn, EFont.Normal, EColor.Normal, True)
         AddIdTextWithValue("TechDataSchall", "Schalldruck_Zuluft", CFormatHelper.EStdFormat.VNenn, EFont.Normal, EColor.Normal, True)
         Select Case eUnitType
-            Case ETopVentDeviceTypes.TC, ETopVentDeviceTypes.TH, ETopVentDeviceTypes.MC, ETopVentDeviceTypes.MHC
-                ' Among the types routed here, only TC, MC and MHC get the
+            Case ETopVentDeviceTypes.TC, ETopVentDeviceTypes.THC, ETopVentDeviceTypes.MC, ETopVentDeviceTypes.MHC
+                ' All types routed here, TC, THC, MC and MHC, get the
                 ' TechDataSchallAussen row, read from Schalldruck_Aussenluft with EFormat.E.
-                ' THC falls to Case Else, and the row is left out.
+                ' Any other type falls to Case Else, and the row is left out.
                 AddIdTextWithValue("TechDataSchallAussen", "Schalldruck_Aussenluft", CFormatHelper.EFormat.E, EFont.Normal, EColor.Normal, True)
             Case Else
         End Select
