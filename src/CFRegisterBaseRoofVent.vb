@@ -107,7 +107,7 @@ Public Class CFRegisterBaseRoofVent : Inherits CFRegisterBase
                              -3.816666667, -4.266666667, 0, 0, 0, -1.458333333, -2.625, 0, 0, -1.641666667, -2.233333333})
         dicKondensatMenge_.Add("kSKm", {0, 0, 0, 0, -2.4, -3.25, -3.15, 0, 0, 0, -2.416666667, _
                               -3.1, -2.966666667, 0, 0, 0, -1.6, -2.166666667, 0, 0, -1.633333333, -2.066666667})
-        dicKondensatMenge_.Add("mediumKm", New Double(23) {})
+        dicKondensatMenge_.Add("mediumKm", New Double(21) {})
         dicKondensatMenge_.Add("kKm", {0, 0, 0, 0, -116.5, -191, -225, 0, 0, 0, -112, -180, _
                            -216, 0, 0, 0, -80, -126, 0, 0, -76, -125})
         ' The first 13 columns carry 150 and the last 9 carry 90.
