@@ -329,11 +329,11 @@ Public MustInherit Class CFRegisterHeating
 
       ' zulässige Austrittstemp. auf 24 Grad begrenzen
       Dim zulaessige_T_aus = 24.0
-      ' Limit of 24 °C. If exceeded, the output is recomputed as the heat needed from
-      ' T_In_Register_WaermeRegister_Heizen up to 24, and the outlet is set to exactly 24.
+      ' Limit of 24 °C. If exceeded, the output is recomputed as the heat needed from the
+      ' electric register inlet up to 24, and the outlet is set to exactly 24.
       If T_Zuluft_Heizen > zulaessige_T_aus Then
         Heizleistung_EL = CConstants.DICHTE_LUFT * (Volumenstrom / 3600) * CConstants.WAERMEKAPAZITAET_LUFT *
-                          (zulaessige_T_aus - T_In_Register_WaermeRegister_Heizen)
+                          (zulaessige_T_aus - (T_Zuluft_Heizen - dT_Register_Heizen))
         T_Zuluft_Heizen = zulaessige_T_aus
       End If
 
@@ -606,11 +606,11 @@ Public MustInherit Class CFRegisterHeating
 
       ' zulässige Austrittstemp. auf 24 Grad begrenzen
       Dim zulaessige_T_aus = 24.0
-      ' Here the recomputed output runs from T_ZuluftPWT_Heizen, the water register inlet, up to
+      ' Here the recomputed output runs from the electric register inlet up to
       ' 24 °C.
       If T_Zuluft_Heizen > zulaessige_T_aus Then
         Heizleistung_EL = CConstants.DICHTE_LUFT * (Volumenstrom / 3600) * CConstants.WAERMEKAPAZITAET_LUFT * _
-                          (zulaessige_T_aus - T_ZuluftPWT_Heizen)
+                          (zulaessige_T_aus - (T_Zuluft_Heizen - dT_Register_Heizen))
         T_Zuluft_Heizen = zulaessige_T_aus
       End If
 
