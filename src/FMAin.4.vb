@@ -78,6 +78,9 @@ Partial Public Class FMain
       ' Finally restores the default cursor whether or not the copy throws.
       m_oFacOutput.CopyToClipBoard()
     Catch ex As Exception
+      MsgBox(ex.Message, _
+             MsgBoxStyle.Critical, _
+             CFRessourcenmanager.GetInstance.GetText("TitelProgramm", CFRessourcenmanager.EResourceTypes.ResText))
     Finally
       Me.Cursor = Cursors.Default
     End Try
@@ -241,6 +244,8 @@ Partial Public Class FMain
       oGraphic.DrawLine(oPen, 400, 300, 400, 600)
       oGraphic.DrawString("T_AUL", oFont, SystemBrushes.WindowText, New Drawing.Point(300, 300))
     End Using
+    oPen.Dispose()
+    oFont.Dispose()
 
     ' This replaces the user's clipboard contents, because the image reaches the text box through
     ' Paste, which reads the clipboard.
