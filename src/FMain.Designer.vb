@@ -1059,7 +1059,7 @@ Partial Class FMain
         Me.pnlOutOptions.SetRowSpan(Me.rtbOutOptions, 2)
         Me.rtbOutOptions.Size = New System.Drawing.Size(676, 378)
         Me.rtbOutOptions.TabIndex = 9
-        Me.rtbOutOptions.Text = """"
+        Me.rtbOutOptions.Text = ""
         'tpOutControl
         Me.tpOutControl.Controls.Add(Me.pnlOutControl)
         Me.tpOutControl.Location = New System.Drawing.Point(4, 22)
