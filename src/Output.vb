@@ -224,7 +224,7 @@ Public Class CFRichTextBoxBase
     ''' <remarks>Does nothing but entering an return / new line.</remarks>
     Protected Function AddCrLf() As Boolean
 
-        ' The empty append still sets the normal font, but the colour is left as it is.
+        ' The empty append still sets the normal font and the normal colour.
         AddText("", EFont.Normal, EColor.Normal, True)
 
         Return True
@@ -394,7 +394,7 @@ Public Class CFRichTextBoxBase
 
         Dim strValue As String = CFormatHelper.Format(i_oValue, i_eFormat)
         Dim strOutput As String = GetText(i_strTextId, i_eResType)
-        strOutput = String.Format(strOutput, i_oValue)
+        strOutput = String.Format(strOutput, strValue)
         Return AddText(strOutput, i_eFont, i_eColor, i_bUseCRLF)
 
     End Function
@@ -488,8 +488,9 @@ Public Class CFRichTextBoxBase
         ' Farbe
         '
         Select Case i_eColor
-            ' Only Red and Blue set a colour. For EColor.Normal the colour in effect at the end of
-            ' the box is kept.
+            ' Red and Blue set their colour, and EColor.Normal sets black again.
+            Case EColor.Normal
+                Me.m_rtbText.SelectionColor = Color.Black
             Case EColor.Red
                 Me.m_rtbText.SelectionColor = Color.Red
             Case EColor.Blue
@@ -543,7 +544,7 @@ Public Class CFRichTextBoxBase
                         bIsFirst = False
                     Else
                         Dim tempHinweis As String = String.Format("\t{0}", oHinweis.Hinweis)
-                        strOutput += AddText(tempHinweis, i_eFont, i_eColor, True)
+                        strOutput = AddText(tempHinweis, i_eFont, i_eColor, True)
                     End If
                 Next
                 AddCrLf()
