@@ -67,6 +67,9 @@ Public Class UDeviceTree
         'simple list of devices
         m_frmPoupup = New FPopupForm()
 
+        If Not m_oPopupHelper Is Nothing Then
+            m_oPopupHelper.Dispose()
+        End If
         m_oPopupHelper = New CPopupHelper(bnDevices)
 
         m_bIsInitialized = True
