@@ -88,7 +88,7 @@ Public Class UInputBase
                     m_tblMain.ColumnStyles(2).Width = WIDTH_ERP
                 Else
                     m_tblMain.ColumnStyles(1).Width = 0
-                    m_tblMain.ColumnStyles(2).Width = 1
+                    m_tblMain.ColumnStyles(2).Width = 0
                 End If
                 m_tblMain.Refresh()
             End If
