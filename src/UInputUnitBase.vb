@@ -44,7 +44,8 @@ Public Class UInputUnitBase
     ''' Summary of Add.
     ''' </summary>
     Public Sub Add(ByVal i_eDevice As CCommon.TDeviceDescription)
-        ' Clear detaches the previous panel but does not dispose it.
+        ' Clear detaches the previous panel; it is disposed below once a new panel replaces it.
+        Dim oPrevious As UserControl = m_oControl
         Controls.Clear()
 
         Select Case (i_eDevice.Family)
@@ -66,6 +67,10 @@ Public Class UInputUnitBase
             Case Else
 
         End Select
+
+        If oPrevious IsNot Nothing AndAlso oPrevious IsNot m_oControl Then
+            oPrevious.Dispose()
+        End If
 
         Controls.Add(m_oControl)
         ' Index 0 is the new panel because Clear left no other child.
