@@ -290,7 +290,7 @@ Public Class UNumericTextBox
     ''' </summary>
     Protected Overrides Sub OnValidating(ByVal e As System.ComponentModel.CancelEventArgs)
         MyBase.OnValidating(e)
-        If Not IsValid() Then
+        If Not CanParse(MyBase.Text) Then
             e.Cancel = True
         End If
         If e.Cancel = False Then
@@ -298,6 +298,14 @@ Public Class UNumericTextBox
             SetFormattedText()
         End If
     End Sub
+
+    Private Function CanParse(ByVal i_strValue As String) As Boolean
+        Dim nNewInt As Integer = 0
+        Dim dblNewDbl As Double = 0.0
+        If m_oValueType Is GetType(Int32) Then Return Integer.TryParse(i_strValue, nNewInt)
+        If m_oValueType Is GetType(Double) Then Return Double.TryParse(i_strValue, dblNewDbl)
+        Return True
+    End Function
 
     Protected Overrides Sub OnKeyDown(ByVal e As System.Windows.Forms.KeyEventArgs)
         Dim str As String = MyBase.Text
@@ -359,7 +367,10 @@ Public Class UNumericTextBox
 
         Select Case (e.KeyChar)
             Case ChrW(Keys.Back)
-                If pos > 0 Then
+                If len > 0 Then
+                    str = str.Remove(pos, len)
+                    len = 0
+                ElseIf pos > 0 Then
                     str = str.Remove(pos - 1, 1)
                     pos -= 1
                 End If
@@ -470,7 +481,7 @@ Public Class UNumericTextBox
             ' "2.00" becomes "2.", since the separator stops the loop.
             If NumDigitsAfterDecimal > 0 AndAlso IncludeTrailingDigit = TriState.False Then
                 ' Need to trim the trailing 0s
-                If UseParensForNegativeNumbers = TriState.True Then
+                If UseParensForNegativeNumbers = TriState.True AndAlso sText.EndsWith(")") Then
                     While sText.EndsWith("0)")
                         sText = sText.Substring(0, sText.Length - 2) & ")"
                     End While
@@ -495,15 +506,17 @@ Public Class UNumericTextBox
         If m_oValueType Is GetType(Int32) Then
             If Not Integer.TryParse(i_strValue, nNewInt) Then Return False
             m_nValueAsInt = nNewInt
+            OnValueChanged(New EventArgs)
             Return True
         ElseIf m_oValueType Is GetType(Double) Then
             If Not Double.TryParse(i_strValue, dblNewDbl) Then Return False
             ' The stored value is the typed number divided by Factor; rounding keeps DecimalShift
             ' extra digits so the display can recover it. With DecimalShift 3 and 2 decimals,
             ' "12.34" is stored as 0.01234, rounded to 5 digits. Math.Round only accepts 0 to 15
-            ' digits, so the sum must stay in that range.
-            dblNewDbl = Math.Round(dblNewDbl / Me.Factor, m_nNumDigitsAfterDecimal + m_nDecimalShift)
+            ' digits, so a negative sum rounds to whole numbers and the sum must stay below 16.
+            dblNewDbl = Math.Round(dblNewDbl / Me.Factor, Math.Max(0, m_nNumDigitsAfterDecimal + m_nDecimalShift))
             m_dblValueAsDbl = dblNewDbl
+            OnValueChanged(New EventArgs)
             Return True
         End If
         OnValueChanged(New EventArgs)
@@ -547,7 +560,7 @@ Public Class UNumericTextBox
                 ' DropDownControl blocks until CloseDropDown is called from the list's selection
                 ' handler.
                 edSvc.DropDownControl(oList)
-                Return oList.SelectedType
+                If oList.SelectedItem IsNot Nothing Then Return oList.SelectedType
             End If
             Return value
         End Function
