@@ -7,6 +7,13 @@ Partial Class UTabControl
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
             If (Not m_oList Is Nothing) Then
+                If disposing Then
+                    For Each oPage As UTabPage In m_oList
+                        If Not Me.Controls.Contains(oPage) Then
+                            oPage.Dispose()
+                        End If
+                    Next
+                End If
                 m_oList.Clear()
                 m_oList = Nothing
             End If
