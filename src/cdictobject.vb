@@ -62,8 +62,8 @@ Public Class CDictObject
                         Dim valueSerializer As New XmlSerializer(GetType(TDeviceDescription))
                         Dim currentValue As TDeviceDescription = CType(valueSerializer.Deserialize(reader), TDeviceDescription)
 
-                        ' Add throws on a duplicate key. Any exception ends reading without a
-                        ' message, and the entries added so far stay in the dictionary.
+                        ' Add throws on a duplicate key. Any exception ends reading and is passed
+                        ' to the caller, and the entries added so far stay in the dictionary.
                         Add(key, currentValue)
 
                     Case Else
@@ -89,7 +89,7 @@ Public Class CDictObject
             reader.ReadEndElement()
 
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
@@ -132,7 +132,7 @@ Public Class CDictObject
             Next
 
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
