@@ -8,11 +8,11 @@ Public Class MainWindowTests
         Return CFRessourcenmanager.GetInstance().GetText("MsgNotImplemented", CFRessourcenmanager.EResourceTypes.ResText)
     End Function
 
-    Private Shared Function FillOutput(ByVal tResult As CFCalculate.TResult) As RichTextBox
+    Private Shared Function FillOutput(ByVal tResult As CFCalculate.TResult, Optional ByVal nTab As Integer = 6) As RichTextBox
         Dim artb As RichTextBox() = Enumerable.Range(0, 8).Select(Function(i) New RichTextBox()).ToArray()
         Dim oOutput As New CFOutput(0, artb(0), 1, artb(1), 2, artb(2), 3, artb(3), 4, artb(4), 5, artb(5), 6, artb(6), 7, artb(7), New Button(), New WebBrowser())
         oOutput.FillData(tResult, CFRessourcenmanager.ESubLanguage.Default)
-        Return artb(6)
+        Return artb(nTab)
     End Function
 
     Private Shared Function NewGrid() As DataGridView
@@ -37,6 +37,18 @@ Public Class MainWindowTests
 
         tResult.oResults.SetValue("Gtyp", "XX-0")
         Assert.Contains(NotImplementedText(), FillOutput(tResult).Text)
+    End Sub
+
+    <Fact>
+    Public Sub TechnicalData_THCShowsTheOutdoorSoundRow_AndRowsAfterAColouredTitleAreBlack()
+        Dim tResult As CFCalculate.TResult = TestInput.Calculate(TestInput.Create(TestInput.Device(CCommon.EFamilies.TopVent, CCommon.ETopVentDeviceTypes.THC)))(0)
+        Dim rtbTechnicalData As RichTextBox = FillOutput(tResult, 2)
+        Dim strLabel As String = CFRessourcenmanager.GetInstance().GetText("TechDataSchallAussen", CFRessourcenmanager.EResourceTypes.ResOutputTechnicalData).Split("\"c)(0)
+        Assert.Contains(strLabel, rtbTechnicalData.Text)
+
+        ' The last row follows the blue title of the cooling performance.
+        rtbTechnicalData.Select(rtbTechnicalData.Text.TrimEnd().Length - 1, 1)
+        Assert.Equal(Drawing.Color.Black.ToArgb(), rtbTechnicalData.SelectionColor.ToArgb())
     End Sub
 
     <Fact>
