@@ -1,4 +1,4 @@
-' Rows of CFDataTWraw.dicValuesRaw (the fields are in CFDataTWraw.2.vb): no catalogue figures exist
+' Rows of CFDataTWraw.dicValuesRaw (the fields are in CFDataTWraw.RawData.vb): no catalogue figures exist
 ' for the coil series. The shared constructor derives one row for every choice the TW panel offers:
 ' - Keys: the series ("W100", "W150", "W200" for the TW-2, TW-3, TW-5 columns of CFDataTW), the
 '   airflow of each speed (V_Input of CFDataTW), the room temperatures of CCommon.GetTRaumList_TW and
