@@ -300,10 +300,8 @@ Public Class UNumericTextBox
     End Sub
 
     Private Function CanParse(ByVal i_strValue As String) As Boolean
-        Dim nNewInt As Integer = 0
-        Dim dblNewDbl As Double = 0.0
-        If m_oValueType Is GetType(Int32) Then Return Integer.TryParse(i_strValue, nNewInt)
-        If m_oValueType Is GetType(Double) Then Return Double.TryParse(i_strValue, dblNewDbl)
+        If m_oValueType Is GetType(Int32) Then Return Integer.TryParse(i_strValue, 0)
+        If m_oValueType Is GetType(Double) Then Return Double.TryParse(i_strValue, 0.0)
         Return True
     End Function
 
@@ -506,8 +504,6 @@ Public Class UNumericTextBox
         If m_oValueType Is GetType(Int32) Then
             If Not Integer.TryParse(i_strValue, nNewInt) Then Return False
             m_nValueAsInt = nNewInt
-            OnValueChanged(New EventArgs)
-            Return True
         ElseIf m_oValueType Is GetType(Double) Then
             If Not Double.TryParse(i_strValue, dblNewDbl) Then Return False
             ' The stored value is the typed number divided by Factor; rounding keeps DecimalShift
@@ -516,8 +512,6 @@ Public Class UNumericTextBox
             ' digits, so a negative sum rounds to whole numbers and the sum must stay below 16.
             dblNewDbl = Math.Round(dblNewDbl / Me.Factor, Math.Max(0, m_nNumDigitsAfterDecimal + m_nDecimalShift))
             m_dblValueAsDbl = dblNewDbl
-            OnValueChanged(New EventArgs)
-            Return True
         End If
         OnValueChanged(New EventArgs)
         Return True
