@@ -144,6 +144,7 @@ Public Class CFInOut
                         FileMode.Open)
 
                 Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+                bf.Binder = New CProjectBinder()
 
                 Dim oFac As New CFInOut()
                 oFac = bf.Deserialize(fs)
@@ -196,6 +197,32 @@ Public Class CFInOut
             Return False
         End Try
     End Function
+#End Region
+
+#Region "Internal Classes:"
+    ''' <summary>
+    ''' Lets LoadBinary build only the program's own types and the dictionary parts that
+    ''' CDictObject is made of; a file that names any other type is not loaded.
+    ''' </summary>
+    Private Class CProjectBinder
+        Inherits System.Runtime.Serialization.SerializationBinder
+
+        Private Shared ReadOnly FRAMEWORK_TYPES As Type() = {GetType(Dictionary(Of String, Object)), _
+                                                             GetType(KeyValuePair(Of String, Object)), _
+                                                             EqualityComparer(Of String).Default.GetType()}
+
+        Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type
+            Dim oAssembly As System.Reflection.Assembly = GetType(CFInOut).Assembly
+            If (New System.Reflection.AssemblyName(assemblyName).Name = oAssembly.GetName().Name) Then
+                Dim oType As Type = oAssembly.GetType(typeName)
+                If (oType IsNot Nothing) Then Return oType
+            End If
+            For Each oType As Type In FRAMEWORK_TYPES
+                If (oType.FullName = typeName) Then Return oType
+            Next
+            Throw New System.Runtime.Serialization.SerializationException(typeName)
+        End Function
+    End Class
 #End Region
 End Class
 
